@@ -16,6 +16,8 @@ namespace MapObjects2
     [ComImport]
     public interface IMoDataConnection
     {
+        [DispId(1)]
+        string Database { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.BStr)] set; }
         /// <summary>
         /// Connect returns a bool for success, so a failed connection shows up as false and not
         /// always as an exception.

@@ -15,6 +15,8 @@ namespace MapObjects2
     [ComImport()]
     public interface IMoStrings
     {
+        [DispId(1)]
+        int Count { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; }
         
         /// <summary>
         ///MapObjects wrapper method for Item</summary>

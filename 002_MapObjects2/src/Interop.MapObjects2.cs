@@ -616,6 +616,8 @@ namespace MapObjects2
     [TypeLibType(TypeLibTypeFlags.FCanCreate), DefaultMember("_Database"), ComImport, Guid("9BD6A64F-CE75-11D1-AF04-204C4F4F5020"), ClassInterface(ClassInterfaceType.None)]
     public class DataConnectionClass : IMoDataConnection, DataConnection
     {
+        [DispId(1)]
+        public virtual extern string Database { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.BStr)] set; }
         /// <summary>
         /// Disconnect is dispatched by id 12, separately from Connect at 11. The two ids must stay
         /// matched to the type library.

@@ -104,65 +104,50 @@ namespace MapObjects2 {
     /// must match the interface method.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_AfterLayerDrawEventHandler(short index, bool canceled, [ComAliasName("stdole.OLE_HANDLE")] int hDC);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_AfterTrackingLayerDrawEventHandler([ComAliasName("stdole.OLE_HANDLE")] int hDC);
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_BeforeLayerDrawEventHandler(short index, [ComAliasName("stdole.OLE_HANDLE")] int hDC);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_BeforeTrackingLayerDrawEventHandler([ComAliasName("stdole.OLE_HANDLE")] int hDC);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_ClickEventHandler();
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_DblClickEventHandler();
     
     /// <summary>
     /// Keep ref bool dropValid here as well, or a handler's answer never reaches the control.
     /// </summary>
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_DragFilesEventHandler([MarshalAs(UnmanagedType.IDispatch)] object fileNames, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y, short state, ref bool dropValid);
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_DrawErrorEventHandler(short index);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_DrawingCanceledEventHandler();
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_DropFilesEventHandler([MarshalAs(UnmanagedType.IDispatch)] object fileNames, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_KeyDownEventHandler(short KeyCode, short Shift);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_KeyPressEventHandler(short KeyAscii);
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_MouseDownEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_MouseMoveEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y);
     
-    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public delegate void _DMapEvents_MouseUpEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int X, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int Y);
 }

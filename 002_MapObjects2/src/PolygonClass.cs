@@ -13,6 +13,10 @@ namespace MapObjects2
     [ComImport, DefaultMember("_Parts"), ClassInterface(ClassInterfaceType.None), Guid("9BD6A662-CE75-11D1-AF04-204C4F4F5020"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class PolygonClass : IMoPolygon, Polygon
     {
+        [DispId(3)]
+        public virtual extern Point Centroid { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(4)]
+        public virtual extern Rectangle Extent { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
         /// <summary>
         /// PreserveSig keeps the native return value as is, so a failing HRESULT is not turned into
         /// an exception here.

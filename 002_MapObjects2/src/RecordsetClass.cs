@@ -15,6 +15,12 @@ namespace MapObjects2
     [DefaultMember("IMoFields")]
     public class RecordsetClass : IMoRecordset, Recordset
     {
+        [DispId(1)]
+        public virtual extern bool EOF { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; }
+        [DispId(2)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; }
+        [DispId(3)]
+        public virtual extern Fields Fields { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
         /// <summary>
         /// PreserveSig together with InternalCall leaves marshalling to the runtime, so the method
         /// signatures here must keep the COM vtable order and types.

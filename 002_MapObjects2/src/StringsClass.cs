@@ -11,6 +11,8 @@ namespace MapObjects2
     [ComImport, ClassInterface((short)0), TypeLibType((short)2), Guid("9BD6A673-CE75-11D1-AF04-204C4F4F5020"), DefaultMember("_Item")]
     public class StringsClass : IMoStrings, Strings
     {
+        [DispId(1)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// Item takes a VARIANT, so either an index or a key can be passed.
         /// </summary>

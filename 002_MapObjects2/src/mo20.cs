@@ -100,6 +100,10 @@ namespace MapObjects2
     [ClassInterface((short) 0), TypeLibType((short) 2), ComImport, Guid("9BD6A65C-CE75-11D1-AF04-204C4F4F5020")]
     public class PointClass : IMoPoint, Point
     {
+        [DispId(1)]
+        public virtual extern double X { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(2)]
+        public virtual extern double Y { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
         // Methods
         [DispId(6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern double DistanceTo([MarshalAs(UnmanagedType.IDispatch)] object shape);
@@ -264,6 +268,18 @@ namespace MapObjects2
     [Guid("9BD6A656-CE75-11D1-AF04-204C4F4F5020"), ClassInterface((short) 0), ComImport, TypeLibType((short) 2)]
     public class MapLayerClass : IMoMapLayer, MapLayer
     {
+        [DispId(1)]
+        public virtual extern GeoDataset GeoDataset { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(2)]
+        public virtual extern Symbol Symbol { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(3)]
+        public virtual extern Recordset Records { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(4)]
+        public virtual extern object Renderer { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Struct)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.Struct)] set; }
+        [DispId(5)]
+        public virtual extern bool Visible { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(6)]
+        public virtual extern Rectangle Extent { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.Interface)] set; }
         // Methods
         [DispId(0x16)]
         [return: MarshalAs(UnmanagedType.Interface)]

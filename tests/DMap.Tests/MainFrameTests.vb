@@ -1,0 +1,69 @@
+Imports DMap
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The main window's own jobs: options, map image viewer, exit.
+''' </summary>
+Public Class MainFrameTests
+
+    Private Function StartFrame() As frmMainFrame
+        Dim frame As New frmMainFrame
+        frame.Show()
+        Settle()
+        Return frame
+    End Function
+
+    <Fact>
+    Public Sub OptionsShowMinutesAndOkStoresMillisecondsAndRestartsAutosave()
+        Dim frame As frmMainFrame = StartFrame()
+        frame.mConfig.UseAutoSave = True
+        frame.mConfig.AutoSaveInterval = 5 * 60 * 1000
+        Dim shown As Decimal
+        Answer(Sub(f)
+                   Dim opt As frmOption = CType(f, frmOption)
+                   shown = opt.udSaveInterval.Value
+                   opt.udSaveInterval.Value = 10
+                   opt.btnOK.PerformClick()
+               End Sub, Sub() frame.mnuOption.PerformClick())
+
+        Assert.Equal(5D, shown)
+        Assert.Equal(10 * 60 * 1000, frame.mConfig.AutoSaveInterval)
+        Assert.Equal(10 * 60 * 1000, frame.tmSave.Interval)
+        Assert.True(frame.tmSave.Enabled)
+        Answer(Press(DialogResult.Yes), Sub() frame.Close())
+    End Sub
+
+    <Fact>
+    Public Sub OpenMapImageShowsPictureAndSizeAndCancelLeavesNoViewer()
+        Dim frame As frmMainFrame = StartFrame()
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "dmap-view.png")
+        Using picture As New Bitmap(64, 48)
+            picture.Save(path, Imaging.ImageFormat.Png)
+        End Using
+
+        Answer(Pick(path), Sub() frame.mnuOpenImage.PerformClick())
+        Dim viewer As ImageView = CType(frame.MdiChildren(0), ImageView)
+        Assert.Equal("64 X 48", viewer.Label7.Text)
+        Assert.Equal(New Size(64, 48), viewer.Viewer.Image.Size)
+
+        Answer(Pick(Nothing), Sub() frame.mnuOpenImage.PerformClick())
+        Settle()
+        Assert.Equal(1, frame.MdiChildren.Length)
+        Answer(Press(DialogResult.Yes), Sub() frame.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksNoKeepsTheProgramYesClosesItAndKeepsTheOptions()
+        Dim frame As frmMainFrame = StartFrame()
+        frame.mConfig.AutoSaveInterval = 7 * 60 * 1000
+
+        Answer(Press(DialogResult.No), Sub() frame.mnuExit.PerformClick())
+        Assert.False(frame.IsDisposed)
+        Assert.True(frame.Visible)
+
+        Answer(Press(DialogResult.Yes), Sub() frame.mnuExit.PerformClick())
+        Assert.True(frame.IsDisposed)
+        Assert.Equal(7 * 60 * 1000, New MyConfig().AutoSaveInterval)
+    End Sub
+End Class

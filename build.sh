@@ -5,7 +5,8 @@ set -euo pipefail
 cd "$(dirname "$0")"
 mkdir -p out/Programs out/DialectDatabase
 gcc -shared -fPIC -o out/libole32.so stubs/ole32/ole32.c
-gcc -no-pie -o out/launcher stubs/mono/launcher.c $(pkg-config --cflags --libs monosgen-2)
+rm -f out/launcher; gcc -no-pie -o out/launcher stubs/mono/launcher.c $(pkg-config --cflags --libs monosgen-2)
+rm -f out/Programs/TransMaker; cp out/launcher out/Programs/TransMaker
 dotnet build DMap.slnx -nologo -clp:ErrorsOnly
 cp -r 003_DMap/mapdata out/
 cp -r 003_DMap/DialectDatabase out/

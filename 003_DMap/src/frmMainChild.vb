@@ -73,6 +73,8 @@ Public Class frmMainChild
     Public Sub ViewMount()
         ' Relies on a layer named "height". The search handlers likewise rely on "A_District".
         Dim p As MapLayer = Me.Map.Layers.Item("height")
+        ' Mono activates a maximized MDI child before its Load has added the layers.
+        If p Is Nothing Then Return
         Dim mainFrame As frmMainFrame = Me.Parent.Parent
         ' Refreshes only when the state changed. This runs on every activation.
         If p.Visible <> mainFrame.mnuViewMount.Checked Then

@@ -480,10 +480,10 @@ Public Class frmMainChild
             ' Flash the selected feature
             Me.Map.FlashShape(poly, 3)
 
-            Me.txtDistrict.Text = selectedDistrict
-            ' Text holds the displayed name. Tag holds the value from GetDistrictName, which
-            ' PopupMenuSelected and lstDialectList_KeyUp use as the district code.
-            Me.txtDistrict.Tag = Me.MapControl.GetDistrictName(CStr(rc.Fields.Item("objectcode").ValueAsString), ly)
+            ' Selected as a click on the map selects it: the name, the code in Tag (which
+            ' PopupMenuSelected and lstDialectList_KeyUp use) and the dialects used there.
+            Dim code As String = CStr(rc.Fields.Item("objectcode").ValueAsString)
+            MapControl_SelectedDistrict(MapControl.DialectData.GetUsedDialect(code), Me.MapControl.GetDistrictName(code, ly), code)
         End If
     End Sub
 

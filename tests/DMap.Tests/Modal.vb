@@ -34,25 +34,34 @@ Public Module Modal
         Return Sub(f) f.DialogResult = result
     End Function
 
-    ''' <summary>Types a path into a file dialog and presses Open or Save; Nothing cancels.</summary>
-    Public Function Pick(ByVal path As String) As Action(Of Form)
+    ''' <summary>
+    ''' Types a path into a file dialog, picks the file type (1-based; 0 keeps it) and presses
+    ''' Open or Save; Nothing cancels.
+    ''' </summary>
+    Public Function Pick(ByVal path As String, Optional ByVal fileType As Integer = 0) As Action(Of Form)
         Return Sub(f)
                    If path Is Nothing Then
                        CType(f.CancelButton, Button).PerformClick()
                        Return
                    End If
-                   FileNameBox(f).Text = path
+                   If fileType > 0 Then Box(f, ComboBoxStyle.DropDownList).SelectedIndex = fileType - 1
+                   Box(f, ComboBoxStyle.DropDown).Text = path
                    CType(f.AcceptButton, Button).PerformClick()
                End Sub
     End Function
 
-    Private Function FileNameBox(ByVal c As Control) As ComboBox
+    Private Function Box(ByVal c As Control, ByVal style As ComboBoxStyle) As ComboBox
         For Each child As Control In c.Controls
-            If child.GetType() Is GetType(ComboBox) AndAlso CType(child, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then Return child
-            Dim found As ComboBox = FileNameBox(child)
+            If child.GetType() Is GetType(ComboBox) AndAlso CType(child, ComboBox).DropDownStyle = style Then Return child
+            Dim found As ComboBox = Box(child, style)
             If found IsNot Nothing Then Return found
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>The text of a message box (Mono's box paints it and keeps it in msgbox_text).</summary>
+    Public Function MessageOf(ByVal box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
     End Function
 
     ''' <summary>Lets the windows handle what is waiting for them.</summary>

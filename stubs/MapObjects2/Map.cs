@@ -24,20 +24,20 @@ namespace MapObjects2.StandIn
         _DMapEvents sink;
         Bitmap buffer;
         bool dirty = true, drawing, tracking, released;
-        int hdc;                    // the hDC of the surface being drawn, during the layer-draw events
+        IntPtr surface;             // the hDC of the surface being drawn, during the layer-draw events
         Geometry flash;
         Size panBy;
         System.Drawing.Rectangle? band;
         MousePointerConstants pointer = MousePointerConstants.moDefault;
 
-        public MoMap() { layers.Changed += Refresh; }
+        public MoMap() { layers.Changed += Invalidate; }
 
         /// <summary>AxHost hands its control here: paint, resize, mouse and key input come from it.</summary>
         internal void Attach(Control control)
         {
             host = control;
             host.Paint += (s, e) => Paint(e.Graphics);
-            host.Resize += (s, e) => Refresh();
+            host.Resize += (s, e) => Invalidate();
             host.MouseDown += (s, e) => { host.Focus(); sink?.MouseDown(Button(e), Shift(Control.ModifierKeys), e.X, e.Y); };
             host.MouseMove += (s, e) => { if (tracking) return; sink?.MouseMove(Button(e), Shift(Control.ModifierKeys), e.X, e.Y); };
             host.MouseUp += (s, e) => { if (tracking) released = true; else sink?.MouseUp(Button(e), Shift(Control.ModifierKeys), e.X, e.Y); };
@@ -196,11 +196,10 @@ namespace MapObjects2.StandIn
         void Raise(Graphics g, Action<int> raise)
         {
             if (sink == null) return;
-            IntPtr h = g.GetHdc();
-            int outer = hdc;
-            hdc = unchecked((int)h.ToInt64());
-            try { raise(hdc); }
-            finally { hdc = outer; g.ReleaseHdc(h); }
+            IntPtr outer = surface;
+            surface = g.GetHdc();
+            try { raise(unchecked((int)surface.ToInt64())); }
+            finally { g.ReleaseHdc(surface); surface = outer; }
         }
 
         static readonly HatchStyle[] hatches =
@@ -277,11 +276,11 @@ namespace MapObjects2.StandIn
         /// <summary>Draws text centred on a map point, onto the surface being drawn (in a layer-draw event).</summary>
         public void DrawText(string text, object shape, TextSymbol symbol)
         {
-            if (hdc == 0 || string.IsNullOrEmpty(text)) return;
+            if (surface == IntPtr.Zero || string.IsNullOrEmpty(text)) return;
             var at = MoPolygon.Of(shape).Centroid.Coordinate;
             var p = Pixels(new[] { at })[0];
             float size = Math.Max(1f, FromMapDistance(symbol.Height));
-            using (var g = Graphics.FromHdc(new IntPtr(hdc)))
+            using (var g = Graphics.FromHdc(surface))
             using (var font = new Font(FontFamily.GenericSansSerif, size, GraphicsUnit.Pixel))
             using (var b = new SolidBrush(Ole(symbol.Color)))
             using (var f = new StringFormat { Alignment = StringAlignment.Center, LineAlignment = StringAlignment.Center })

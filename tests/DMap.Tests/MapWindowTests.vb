@@ -146,7 +146,7 @@ Public Class MapWindowTests
     <Fact>
     Public Sub SaveMapImageWritesEachFormatAt1000AndWholeMapAt2500KeepingTheView()
         Dim child As frmMainChild = NewMap()
-        Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "dmap-images")).FullName
+        Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
         Dim extensions() As String = {"bmp", "jpg", "tiff", "gif", "emf", "wmf"}
         For format As Integer = 1 To 6
             Dim path As String = IO.Path.Combine(dir, "view." & extensions(format - 1))

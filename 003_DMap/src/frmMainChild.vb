@@ -415,12 +415,16 @@ Public Class frmMainChild
         Dim p As frmMainFrame = CType(Me.Parent.Parent, frmMainFrame)
         If rs = DialogResult.Yes Then
             ' Saving runs before CloseConnection, because SaveFile updates the database through
-            ' the same engine.
+            ' the same engine. mnuSave saves ActiveMdiChild, which on exit need not be this window.
+            Me.Activate()
             p.mnuSave.PerformClick()
         End If
         MapControl.dbEngine.CloseConnection()
 
         Me.Hide()
+        ' Unselected first: Mono re-creates the list on leaving the frame and raises its selection
+        ' again, whose handler needs the frame.
+        lvDialectInfo.SelectedItems.Clear()
         Me.MdiParent = Nothing
         p.EnableTools()
     End Sub
@@ -512,7 +516,8 @@ Public Class frmMainChild
         Dim dlg As DialectInfo = New DialectInfo
         Dim mf As frmMainFrame = CType(Me.Parent.Parent, frmMainFrame)
         dlg.dialect_data = MapControl.DialectData
-        dlg.DbPath = mf.mConfig.DBPath
+        ' In full (the setting may mix \ and /), as the file dialog gives its file, for the prefix test.
+        dlg.DbPath = IO.Path.GetFullPath(mf.mConfig.DBPath)
         If dlg.ShowDialog() = DialogResult.OK Then
             MapControl.DialectData = dlg.dialect_data
             ShowInfo()

@@ -186,7 +186,7 @@ Public Class frmMainFrame
         SaveDialog.FileName = "newmap1.dia"
         Dim result As DialogResult
         result = SaveDialog.ShowDialog()
-        tmSave.Enabled = True
+        tmSave.Enabled = mConfig.UseAutoSave
         If result = DialogResult.OK Then
           StrFileName = SaveDialog.FileName
         End If
@@ -227,7 +227,7 @@ Public Class frmMainFrame
           mainChild.Text = StrFileName
         End If
       End If
-      tmSave.Enabled = True
+      tmSave.Enabled = mConfig.UseAutoSave
     End If
     SaveDialog.Dispose()
   End Sub
@@ -515,14 +515,19 @@ Public Class frmMainFrame
 
     Dim mainChild As frmMainChild
     Dim mainChildform As Form
+    Dim activeChild As Form = ActiveMdiChild
 
+    ' mnuSave_Click saves ActiveMdiChild, so each map window is activated in turn, and the one
+    ' the user had active is activated again afterwards.
     For Each mainChildform In Me.MdiChildren
       mainChild = mainChildform
       If mainChild Is Nothing = False And _
          mainChild.GetType().Name = "frmMainChild" Then
+        mainChild.Activate()
         mnuSave_Click(tmSave, e)
       End If
     Next
+    activeChild.Activate()
   End Sub
 
   Private Sub mnuRunSoundProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRunSoundProcess.Click

@@ -484,10 +484,10 @@ namespace DialectDBEngine
 		//표준어가 주어졌을 때 이것이 포함되는 어휘들을 가져오기..
 		public bool BuildDialectMapFromDatabase(string strStandardWord, ref DIALECT_MAP_BLOCK dmbOne)
 		{
-			dmbOne.Initialize();
 			string[] arrDiaWords = StandardWord2DialectWords(strStandardWord);
             if (arrDiaWords != null)
             {
+				dmbOne.Initialize();
 				dmbOne.StandardWord = strStandardWord;
 				int nWords = arrDiaWords.Length;
                 if (dmbOne.DialectWords == null)

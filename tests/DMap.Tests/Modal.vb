@@ -2,30 +2,44 @@ Imports System.Collections.Generic
 
 ''' <summary>
 ''' Answers the modal box that a call opens, the way a user would: a timer finds the new form
-''' while the box's own loop runs and hands it to the answer.
+''' while the box's own loop runs and hands it to the answer. A message box that opens over it in
+''' turn (a file dialog's "overwrite?" or "does not exist") is confirmed. An Answer inside an
+''' answer handles the boxes of its own call.
 ''' </summary>
 Public Module Modal
 
+    Private depth As Integer
+
     Public Sub Answer(ByVal reply As Action(Of Form), ByVal opens As Action)
-        Dim before As New List(Of Form)
+        Dim seen As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            before.Add(f)
+            seen.Add(f)
         Next
+        Dim level As Integer = depth + 1
+        Dim replied As Boolean = False
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
+                               If depth <> level Then Return
+                               Dim top As Form = Nothing, count As Integer = 0
                                For Each f As Form In Application.OpenForms
-                                   If Not before.Contains(f) AndAlso f.Visible AndAlso f.Modal Then
-                                       t.Stop()
-                                       reply(f)
-                                       Return
-                                   End If
+                                   If Not seen.Contains(f) AndAlso f.Visible AndAlso f.Modal Then top = f : count += 1
                                Next
+                               If top Is Nothing Then Return
+                               seen.Add(top)
+                               If Not replied AndAlso count = 1 Then
+                                   replied = True
+                                   reply(top)
+                               ElseIf top.GetType().Name = "MessageBoxForm" Then
+                                   top.DialogResult = DialogResult.Yes
+                               End If
                            End Sub
+        depth = level
         t.Start()
         Try
             opens()
         Finally
             t.Dispose()
+            depth = level - 1
         End Try
     End Sub
 

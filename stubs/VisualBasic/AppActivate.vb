@@ -46,16 +46,16 @@ Friend Module AppActivateStandIn
     Dim screen As IntPtr
   End Structure
 
-  Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
-  Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal display As IntPtr) As IntPtr
-  Private Declare Function XInternAtom Lib "libX11.so.6" (ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-  Private Declare Function XQueryTree Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef children As IntPtr, ByRef count As Integer) As Integer
-  Private Declare Function XGetWindowProperty Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal [property] As IntPtr, ByVal offset As IntPtr, ByVal length As IntPtr, ByVal delete As Boolean, ByVal requested As IntPtr, ByRef type As IntPtr, ByRef format As Integer, ByRef items As IntPtr, ByRef bytesAfter As IntPtr, ByRef data As IntPtr) As Integer
+  Friend Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
+  Friend Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal display As IntPtr) As IntPtr
+  Friend Declare Function XInternAtom Lib "libX11.so.6" (ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
+  Friend Declare Function XQueryTree Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef children As IntPtr, ByRef count As Integer) As Integer
+  Friend Declare Function XGetWindowProperty Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal [property] As IntPtr, ByVal offset As IntPtr, ByVal length As IntPtr, ByVal delete As Boolean, ByVal requested As IntPtr, ByRef type As IntPtr, ByRef format As Integer, ByRef items As IntPtr, ByRef bytesAfter As IntPtr, ByRef data As IntPtr) As Integer
   Private Declare Function XGetWindowAttributes Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef attributes As XWindowAttributes) As Integer
   Private Declare Function XRaiseWindow Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr) As Integer
   Private Declare Function XSetInputFocus Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal revertTo As Integer, ByVal time As IntPtr) As Integer
   Private Declare Function XFlush Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
-  Private Declare Function XFree Lib "libX11.so.6" (ByVal data As IntPtr) As Integer
-  Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
+  Friend Declare Function XFree Lib "libX11.so.6" (ByVal data As IntPtr) As Integer
+  Friend Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
 
 End Module

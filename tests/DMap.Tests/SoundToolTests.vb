@@ -66,12 +66,4 @@ Public Class SoundToolTests
         XFree(data)
         Return pid
     End Function
-
-    Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
-    Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal display As IntPtr) As IntPtr
-    Private Declare Function XInternAtom Lib "libX11.so.6" (ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    Private Declare Function XQueryTree Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef children As IntPtr, ByRef count As Integer) As Integer
-    Private Declare Function XGetWindowProperty Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal [property] As IntPtr, ByVal offset As IntPtr, ByVal length As IntPtr, ByVal delete As Boolean, ByVal requested As IntPtr, ByRef type As IntPtr, ByRef format As Integer, ByRef items As IntPtr, ByRef bytesAfter As IntPtr, ByRef data As IntPtr) As Integer
-    Private Declare Function XFree Lib "libX11.so.6" (ByVal data As IntPtr) As Integer
-    Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
 End Class

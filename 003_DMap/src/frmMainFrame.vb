@@ -400,6 +400,7 @@ Public Class frmMainFrame
         tbZoomRect.Enabled = True
         tbSave.Enabled = True
         tbSaveImage.Enabled = True
+        ShowMenuStates(MainMenu.MenuItems, ShownMenu.MenuItems)
         Exit Sub
       End If
     End If
@@ -422,7 +423,34 @@ Public Class frmMainFrame
     tbZoomRect.Enabled = False
     tbSave.Enabled = False
     tbSaveImage.Enabled = False
+    ShowMenuStates(MainMenu.MenuItems, ShownMenu.MenuItems)
 
+  End Sub
+
+  ''' <summary>
+  ''' The menu the frame shows: under Mono a maximized child shows a copy of MainMenu, made when it
+  ''' was activated, with the Enabled and Checked states of that moment.
+  ''' </summary>
+  Friend ReadOnly Property ShownMenu() As Menu
+    Get
+      Return GetType(Form).GetProperty("ActiveMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Me, Nothing)
+    End Get
+  End Property
+
+  ''' <summary>
+  ''' Carries the Enabled and Checked states of MainMenu's items to the items of the same text in
+  ''' the menu shown, so that they can be chosen and their shortcuts run.
+  ''' </summary>
+  Private Sub ShowMenuStates(ByVal items As Menu.MenuItemCollection, ByVal shownItems As Menu.MenuItemCollection)
+    For Each shown As MenuItem In shownItems
+      For Each item As MenuItem In items
+        If item IsNot shown And item.Text = shown.Text Then
+          shown.Enabled = item.Enabled
+          shown.Checked = item.Checked
+          ShowMenuStates(item.MenuItems, shown.MenuItems)
+        End If
+      Next
+    Next
   End Sub
 
   Private Sub mnuFile_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFile.Popup
@@ -433,6 +461,7 @@ Public Class frmMainFrame
     ' The checkmark flips before the child check, so it toggles even when no map is open. It is a
     ' single state shared by all map windows.
     mnuViewMount.Checked = Not mnuViewMount.Checked
+    ShowMenuStates(MainMenu.MenuItems, ShownMenu.MenuItems)
     If ActiveMdiChild Is Nothing Then Exit Sub
     If ActiveMdiChild.GetType().Name = "frmMainChild" Then
       Dim mainChild As frmMainChild
@@ -577,6 +606,7 @@ Public Class frmMainFrame
 
   Private Sub mnuSymColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSymColor.Click
     mnuSymColor.Checked = Not mnuSymColor.Checked
+    ShowMenuStates(MainMenu.MenuItems, ShownMenu.MenuItems)
     If ActiveMdiChild Is Nothing Then Exit Sub
     If ActiveMdiChild.GetType().Name = "frmMainChild" Then
       Dim mainChild As frmMainChild

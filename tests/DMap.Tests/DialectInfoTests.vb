@@ -31,7 +31,7 @@ Public Class DialectInfoTests
         ' Joined as the default setting is: StartupPath & "\DialectDatabase".
         frame.mConfig.DBPath = copy & "\DialectDatabase"
         frame.mConfig.UseRandSymbol = True
-        frame.mnuNew.PerformClick()
+        Choose(frame, "파일", "새 문서")
         Settle()
         child = CType(frame.ActiveMdiChild, frmMainChild)
         child.txtSWord.Text = "옥수수"

@@ -32,7 +32,7 @@ Public Class DialectMapTests
     End Sub
 
     Private Function NewMap(Optional ByVal word As String = Nothing) As frmMainChild
-        frame.mnuNew.PerformClick()
+        Choose(frame, "파일", "새 문서")
         Settle()
         Dim child As frmMainChild = CType(frame.ActiveMdiChild, frmMainChild)
         If word IsNot Nothing Then Enter(child.txtSWord, word)
@@ -151,7 +151,7 @@ Public Class DialectMapTests
     Private Function SavedAs(ByVal child As frmMainChild, ByVal name As String) As String
         Dim path As String = IO.Path.Combine(dir, name)
         child.Activate()
-        Answer(Pick(path), Sub() frame.mnuSaveAs.PerformClick())
+        Answer(Pick(path), Sub() Choose(frame, "파일", "다른 이름으로 저장"))
         Return path
     End Function
 
@@ -161,7 +161,7 @@ Public Class DialectMapTests
         Assign(child)
         Dialect(child, "강낭대죽").SupInfoPaths.Add("\media\gang.wav")
         Dim path As String = IO.Path.Combine(dir, "new.dia")
-        Answer(Pick(path), Sub() frame.mnuSave.PerformClick())
+        Answer(Pick(path), Sub() Choose(frame, "파일", "저장"))
 
         Assert.Equal({path, path}, {child.DocName, child.Text})
         Assert.Equal({"3301", "3501", "3801", "3201"}, child.MapControl.dbEngine.DialectWord2DistricCodes("옥시기"))
@@ -177,7 +177,7 @@ Public Class DialectMapTests
         frame.tmSave.Enabled = False
         Dim child As frmMainChild = NewMap("옥수수")
         Assign(child)
-        Answer(Pick(Nothing), Sub() frame.mnuSave.PerformClick())
+        Answer(Pick(Nothing), Sub() Choose(frame, "파일", "저장"))
         Assert.Equal("새지도", child.DocName)
         Assert.Empty(IO.Directory.GetFiles(dir, "*.dia"))
         Assert.DoesNotContain("3201", child.MapControl.dbEngine.DialectWord2DistricCodes("옥시기"))

@@ -25,7 +25,7 @@ Public Class MainFrameTests
                    shown = opt.udSaveInterval.Value
                    opt.udSaveInterval.Value = 10
                    opt.btnOK.PerformClick()
-               End Sub, Sub() frame.mnuOption.PerformClick())
+               End Sub, Sub() Choose(frame, "도구", "옵션"))
 
         Assert.Equal(5D, shown)
         Assert.Equal(10 * 60 * 1000, frame.mConfig.AutoSaveInterval)
@@ -42,12 +42,12 @@ Public Class MainFrameTests
             picture.Save(path, Imaging.ImageFormat.Png)
         End Using
 
-        Answer(Pick(path), Sub() frame.mnuOpenImage.PerformClick())
+        Answer(Pick(path), Sub() Choose(frame, "파일", "지도이미지 불러오기"))
         Dim viewer As ImageView = CType(frame.MdiChildren(0), ImageView)
         Assert.Equal("64 X 48", viewer.Label7.Text)
         Assert.Equal(New Size(64, 48), viewer.Viewer.Image.Size)
 
-        Answer(Pick(Nothing), Sub() frame.mnuOpenImage.PerformClick())
+        Answer(Pick(Nothing), Sub() Choose(frame, "파일", "지도이미지 불러오기"))
         Settle()
         Assert.Equal(1, frame.MdiChildren.Length)
         Answer(Press(DialogResult.Yes), Sub() frame.Close())

@@ -24,7 +24,7 @@ Public Class MapWindowTests
     End Sub
 
     Private Function NewMap() As frmMainChild
-        frame.mnuNew.PerformClick()
+        Choose(frame, "파일", "새 문서")
         Settle()
         Return CType(frame.ActiveMdiChild, frmMainChild)
     End Function
@@ -64,7 +64,7 @@ Public Class MapWindowTests
     Public Sub ToolsFromMenuAndToolbarAreKeptPerWindowAndResyncedOnActivation()
         Dim first As frmMainChild = NewMap()
         Dim second As frmMainChild = NewMap()
-        frame.mnuZoomIn.PerformClick()
+        Choose(frame, "도구", "지도확대")
         Assert.Equal(1, second.MapControl.ToolStatus)
         Assert.True(frame.tbZoomIn.Pushed)
         GetType(frmMainFrame).GetMethod("MainToolBar_ButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(
@@ -92,12 +92,15 @@ Public Class MapWindowTests
     <Fact>
     Public Sub ViewMenuHidesAndShowsMountainsAndDistrictNames()
         Dim child As frmMainChild = NewMap()
-        frame.mnuViewMount.PerformClick()
-        Assert.False(child.Map.Layers.Item("height").Visible)
-        frame.mnuViewMount.PerformClick()
-        Assert.True(child.Map.Layers.Item("height").Visible)
-        frame.mnuSymColor.PerformClick()
-        Assert.False(child.MapControl.ViewDistrictName)
+        Dim view As MenuItem = frame.ShownMenu.MenuItems.Cast(Of MenuItem).First(Function(m) m.Text = "표시")
+        Dim shortcut As Func(Of Boolean) = Function() CBool(GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance) _
+            .Invoke(frame, New Object() {New Message(), Keys.Control Or Keys.M}))
+        Assert.True(shortcut())
+        Assert.False(child.Map.Layers.Item("height").Visible Or view.MenuItems(0).Checked)
+        Assert.True(shortcut())
+        Assert.True(child.Map.Layers.Item("height").Visible And view.MenuItems(0).Checked)
+        Choose(frame, "표시", "지명표시")
+        Assert.False(child.MapControl.ViewDistrictName Or view.MenuItems(1).Checked)
     End Sub
 
     <Fact>
@@ -150,7 +153,7 @@ Public Class MapWindowTests
         Dim extensions() As String = {"bmp", "jpg", "tiff", "gif", "emf", "wmf"}
         For format As Integer = 1 To 6
             Dim path As String = IO.Path.Combine(dir, "view." & extensions(format - 1))
-            Answer(Pick(path, format), Sub() frame.mnuSaveImage.PerformClick())
+            Answer(Pick(path, format), Sub() Choose(frame, "파일", "지도이미지 저장"))
             Using saved As Image = Image.FromFile(path)
                 Assert.Equal(New Size(1000, 1000), saved.Size)
             End Using
@@ -158,7 +161,7 @@ Public Class MapWindowTests
 
         Dim view As MapObjects2.Rectangle = child.Map.Extent
         Dim whole As String = IO.Path.Combine(dir, "whole.bmp")
-        Answer(Pick(whole, 1), Sub() frame.mnuAllMapSave.PerformClick())
+        Answer(Pick(whole, 1), Sub() Choose(frame, "파일", "전체 지도이미지 저장"))
         Using saved As New Bitmap(whole)
             Assert.Equal(New Size(2500, 2500), saved.Size)
             Dim colours As New HashSet(Of Color)

@@ -78,6 +78,17 @@ Public Module Modal
         Return CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
     End Function
 
+    ''' <summary>
+    ''' Chooses an item from the menu the frame shows (under Mono a maximized child's copy of it),
+    ''' as a user does: a greyed item cannot be chosen.
+    ''' </summary>
+    Public Sub Choose(ByVal frame As DMap.frmMainFrame, ByVal menu As String, ByVal item As String)
+        Dim shown As MenuItem = frame.ShownMenu.MenuItems.Cast(Of MenuItem).First(Function(m) m.Text = menu) _
+            .MenuItems.Cast(Of MenuItem).First(Function(m) m.Text.StartsWith(item))
+        Assert.True(shown.Enabled, item & " is greyed")
+        shown.PerformClick()
+    End Sub
+
     ''' <summary>Lets the windows handle what is waiting for them.</summary>
     Public Sub Settle()
         For i As Integer = 1 To 20

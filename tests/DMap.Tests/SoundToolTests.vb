@@ -15,7 +15,7 @@ Public Class SoundToolTests
         Settle()
         Dim started As Process = Nothing
         Try
-            frame.mnuRunSoundProcess.PerformClick()
+            Choose(frame, "도구", "메아리 편집기 실행")
             Assert.True(WaitFor(Function() Process.GetProcessesByName("TransMaker").Length > 0), "no TransMaker started")
             started = Process.GetProcessesByName("TransMaker")(0)
             ' Its window, the newest, is on top; then DMap's frame is put above it.
@@ -28,7 +28,7 @@ Public Class SoundToolTests
             ' the process has a visible window, as VB's does).
             Assert.True(WaitFor(Function()
                                     Try
-                                        frame.mnuRunSoundProcess.PerformClick()
+                                        Choose(frame, "도구", "메아리 편집기 실행")
                                         Return True
                                     Catch ex As ArgumentException
                                         Return False

@@ -425,7 +425,9 @@ Public Class frmMainChild
         ' Unselected first: Mono re-creates the list on leaving the frame and raises its selection
         ' again, whose handler needs the frame.
         lvDialectInfo.SelectedItems.Clear()
-        Me.MdiParent = Nothing
+        ' Taken off the frame's MDI area: Mono shows a child whose MdiParent is set to Nothing as a
+        ' top-level window again, whose map then raises events without the frame.
+        Me.Parent.Controls.Remove(Me)
         p.EnableTools()
     End Sub
 

@@ -33,7 +33,7 @@ Friend Module AppActivateStandIn
     If Not found Then Throw New ArgumentException("Process '" & ProcessId & "' was not found.")
   End Sub
 
-  <StructLayout(LayoutKind.Sequential)> Private Structure XWindowAttributes
+  <StructLayout(LayoutKind.Sequential)> Friend Structure XWindowAttributes
     Dim x, y, width, height, borderWidth, depth As Integer
     Dim visual, root As IntPtr
     Dim windowClass, bitGravity, winGravity, backingStore As Integer
@@ -51,7 +51,7 @@ Friend Module AppActivateStandIn
   Friend Declare Function XInternAtom Lib "libX11.so.6" (ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
   Friend Declare Function XQueryTree Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef children As IntPtr, ByRef count As Integer) As Integer
   Friend Declare Function XGetWindowProperty Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal [property] As IntPtr, ByVal offset As IntPtr, ByVal length As IntPtr, ByVal delete As Boolean, ByVal requested As IntPtr, ByRef type As IntPtr, ByRef format As Integer, ByRef items As IntPtr, ByRef bytesAfter As IntPtr, ByRef data As IntPtr) As Integer
-  Private Declare Function XGetWindowAttributes Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef attributes As XWindowAttributes) As Integer
+  Friend Declare Function XGetWindowAttributes Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByRef attributes As XWindowAttributes) As Integer
   Private Declare Function XRaiseWindow Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr) As Integer
   Private Declare Function XSetInputFocus Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal revertTo As Integer, ByVal time As IntPtr) As Integer
   Private Declare Function XFlush Lib "libX11.so.6" (ByVal display As IntPtr) As Integer

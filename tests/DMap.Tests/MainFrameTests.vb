@@ -54,16 +54,36 @@ Public Class MainFrameTests
     End Sub
 
     <Fact>
-    Public Sub ExitAsksNoKeepsTheProgramYesClosesItAndKeepsTheOptions()
+    Public Sub ExitAsksToSaveEachMapWindowThenOnceToExitNoOrCancelKeepsTheProgramYesClosesItAndKeepsTheOptions()
         Dim frame As frmMainFrame = StartFrame()
         frame.mConfig.AutoSaveInterval = 7 * 60 * 1000
+        Answer(Press(DialogResult.No), Sub() Choose(frame, "파일", "끝내기"))
+        Assert.True(frame.Visible And Not frame.IsDisposed)
 
-        Answer(Press(DialogResult.No), Sub() frame.mnuExit.PerformClick())
+        Choose(frame, "파일", "새 문서")
+        Settle()
+        Dim child As Form = frame.ActiveMdiChild
+        Dim asked As String = Nothing
+        Answer(Sub(f)
+                   asked = MessageOf(f)
+                   f.DialogResult = DialogResult.Cancel
+               End Sub, Sub() Choose(frame, "파일", "끝내기"))
+        Assert.Equal("새지도 지도를 저장하시겠습니까?", asked)
+        Assert.Equal(New Form() {child}, frame.MdiChildren)
         Assert.False(frame.IsDisposed)
-        Assert.True(frame.Visible)
 
-        Answer(Press(DialogResult.Yes), Sub() frame.mnuExit.PerformClick())
+        ' No to saving the map, then Yes to the exit question.
+        Answer(Press(DialogResult.No), Sub() Choose(frame, "파일", "끝내기"))
         Assert.True(frame.IsDisposed)
+        Assert.False(Shown(child), "the closed map window is left on the screen")
         Assert.Equal(7 * 60 * 1000, New MyConfig().AutoSaveInterval)
     End Sub
+
+    ''' <summary>Whether X shows the window of a control on the screen (its map state IsViewable).</summary>
+    Private Shared Function Shown(ByVal c As Control) As Boolean
+        Dim display As IntPtr = XOpenDisplay(IntPtr.Zero), attributes As XWindowAttributes
+        XGetWindowAttributes(display, c.Handle, attributes)
+        XCloseDisplay(display)
+        Return attributes.mapState = 2
+    End Function
 End Class

@@ -74,6 +74,18 @@ namespace MyMoCtrl.Tests
         }
 
         [Fact]
+        public void AZoomInToolClickOnAFreshControlZoomsInFromTheFullExtent()
+        {
+            map.ToolStatus = 1;
+            double before = map.axMap.Extent.Width;
+            typeof(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic | BindingFlags.Instance)
+                .Invoke(map.axMap, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 200, 200, 0) });
+
+            Assert.Equal(0.8, map.ZoomFactor, 6);
+            Assert.True(map.axMap.Extent.Width < before);
+        }
+
+        [Fact]
         public void ToolStatusOutsideZeroToFourBecomesZeroAndThePointerFollows()
         {
             map.ToolStatus = 3;

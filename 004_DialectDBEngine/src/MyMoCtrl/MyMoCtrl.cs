@@ -73,6 +73,8 @@ namespace MyMoCtrl
 			InitializeComponent();
 			this.axMap.Dock = System.Windows.Forms.DockStyle.Fill;
 			m_toolStatus = 0;
+			// A fresh control shows the full extent, so the zoom tools start from a factor of 1.
+			m_zoomFactor = 1.0;
 			// ZoomMap refuses any view narrower than this width in map units.
 			axMap.MinWidth = 1000;
 			dbEngine = new DialectDBEngineCore();
@@ -198,7 +200,7 @@ namespace MyMoCtrl
 				ZoomMap( m_zoomFactor*0.8, e.x, e.y);
 			else if( m_toolStatus == 2)
 				ZoomMap( m_zoomFactor*1.25, e.x, e.y);
-			else if( m_toolStatus == 4)
+			else if( m_toolStatus == 3 || m_toolStatus == 4)
 			{
 			}
 			else if( e.shift== 0 && e.button ==1)
@@ -453,35 +455,35 @@ namespace MyMoCtrl
 					p = pg.Centroid;
 
 					/* 색만 지정해서 출력 */
-					if( name.IndexOf("자강도") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xbf, 0x5b, 0xf4).ToArgb() & 0xffffff);
+					if( name.IndexOf("자강도") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xbf, 0x5b, 0xf4));
 					// Every test runs, so when several names match, the last match decides the
 					// colour. When none match, the colour of the previous district in this pass is
 					// kept.
-					if( name.IndexOf("량강도") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0x80, 0xa0, 0x70).ToArgb() & 0xffffff);
-					if( name.IndexOf("함경북도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0xe0, 0x73, 0xa0).ToArgb() & 0xffffff);
-					if( name.IndexOf("평양시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xff, 0x69, 0x6d).ToArgb() & 0xffffff);
-					if( name.IndexOf("함경남도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0xff, 0x69, 0x6d).ToArgb() & 0xffffff);
-					if( name.IndexOf("평안남도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0xe0, 0x73, 0xa0).ToArgb() & 0xffffff);
-					if( name.IndexOf("남포시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xe0, 0x73, 0xa0).ToArgb() & 0xffffff);
-					if( name.IndexOf("평안북도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0x80, 0xa0, 0x70).ToArgb() & 0xffffff);
-					if( name.IndexOf("황해남도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0x80, 0xa0, 0x70).ToArgb() & 0xffffff);
-					if( name.IndexOf("개성시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xff, 0x69, 0x6d).ToArgb() & 0xffffff);
-					if( name.IndexOf("강원도(남)") >= 0)		gDistrictSym.Color = (uint)(Color.FromArgb(0x80, 0xa0, 0x70).ToArgb() & 0xffffff);
-					if( name.IndexOf("강원도(북)") >= 0)		gDistrictSym.Color = (uint)(Color.FromArgb(0xc5, 0x8c, 0xf8).ToArgb() & 0xffffff);
-					if( name.IndexOf("경상북도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0xe0, 0x73, 0xa0).ToArgb() & 0xffffff);
-					if( name.IndexOf("라선시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0x80, 0xa0, 0x70).ToArgb() & 0xffffff);
-					if( name.IndexOf("경상남도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0x50, 0x6c, 0xe0).ToArgb() & 0xffffff);
-					if( name.IndexOf("대구시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0x6f, 0x90, 0x60).ToArgb() & 0xffffff);
-					if( name.IndexOf("부산시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0x9f, 0xaf, 0x80).ToArgb() & 0xffffff);
-					if( name.IndexOf("경기도") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xe0, 0x73, 0xa0).ToArgb() & 0xffffff);
-					if( name.IndexOf("전라남도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0x80, 0xa0, 0x70).ToArgb() & 0xffffff);
-					if( name.IndexOf("충청남도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0x80, 0xa0, 0x70).ToArgb() & 0xffffff);
-					if( name.IndexOf("충청북도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0xc5, 0x8c, 0xf8).ToArgb() & 0xffffff);
-					if( name.IndexOf("전라북도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0xff, 0x69, 0x6d).ToArgb() & 0xffffff);
-					if( name.IndexOf("서울시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xa4, 0xb4, 0x84).ToArgb() & 0xffffff);
-					if( name.IndexOf("인천시") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xb3, 0xb9, 0x8a).ToArgb() & 0xffffff);
-					if( name.IndexOf("황해북도") >= 0)			gDistrictSym.Color = (uint)(Color.FromArgb(0xe0, 0xc7, 0x8f).ToArgb() & 0xffffff);
-					if( name.IndexOf("제주") >= 0)				gDistrictSym.Color = (uint)(Color.FromArgb(0xe0, 0xc7, 0x8f).ToArgb() & 0xffffff);
+					if( name.IndexOf("량강도") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x80, 0xa0, 0x70));
+					if( name.IndexOf("함경북도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0x73, 0xa0));
+					if( name.IndexOf("평양시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xff, 0x69, 0x6d));
+					if( name.IndexOf("함경남도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xff, 0x69, 0x6d));
+					if( name.IndexOf("평안남도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0x73, 0xa0));
+					if( name.IndexOf("남포시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0x73, 0xa0));
+					if( name.IndexOf("평안북도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x80, 0xa0, 0x70));
+					if( name.IndexOf("황해남도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x80, 0xa0, 0x70));
+					if( name.IndexOf("개성시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xff, 0x69, 0x6d));
+					if( name.IndexOf("강원도(남)") >= 0)		gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x80, 0xa0, 0x70));
+					if( name.IndexOf("강원도(북)") >= 0)		gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xc5, 0x8c, 0xf8));
+					if( name.IndexOf("경상북도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0x73, 0xa0));
+					if( name.IndexOf("라선시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x80, 0xa0, 0x70));
+					if( name.IndexOf("경상남도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x50, 0x6c, 0xe0));
+					if( name.IndexOf("대구시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x6f, 0x90, 0x60));
+					if( name.IndexOf("부산시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x9f, 0xaf, 0x80));
+					if( name.IndexOf("경기도") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0x73, 0xa0));
+					if( name.IndexOf("전라남도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x80, 0xa0, 0x70));
+					if( name.IndexOf("충청남도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0x80, 0xa0, 0x70));
+					if( name.IndexOf("충청북도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xc5, 0x8c, 0xf8));
+					if( name.IndexOf("전라북도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xff, 0x69, 0x6d));
+					if( name.IndexOf("서울시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xa4, 0xb4, 0x84));
+					if( name.IndexOf("인천시") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xb3, 0xb9, 0x8a));
+					if( name.IndexOf("황해북도") >= 0)			gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0xc7, 0x8f));
+					if( name.IndexOf("제주") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0xc7, 0x8f));
 
 					/* drawfont size */
 					index = name.IndexOf(" ");

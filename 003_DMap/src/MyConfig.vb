@@ -26,6 +26,7 @@ Public Class MyConfig
                 Me.UseAutoSave = userregistry.GetValue("AutoSave", True)
                 Me.AutoSaveInterval = userregistry.GetValue("Interval", 5 * 60 * 1000)
                 Me.DBPath = userregistry.GetValue("DBPath", Application.StartupPath & "\DialectDatabase")
+                userregistry.Close()
             Else
                 Me.UseRandSymbol = True
                 Me.UseAutoSave = True
@@ -47,7 +48,9 @@ Public Class MyConfig
             userregistry.SetValue("AutoSave", Me.UseAutoSave)
             userregistry.SetValue("Interval", Me.AutoSaveInterval)
             userregistry.SetValue("DBPath", Me.DBPath)
+            userregistry.Close()
         End If
+        Return Not userregistry Is Nothing
     End Function
 
     Public Sub New()

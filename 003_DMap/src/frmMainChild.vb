@@ -239,12 +239,12 @@ Public Class frmMainChild
     Public Function SaveFile(ByVal fn As String) As Boolean
         Dim dialect As DIALECT_MAP_BLOCK = MapControl.DialectData
         Dim extent As MapObjects2.Rectangle = Me.Map.Extent
+        Dim f As IO.StreamWriter = Nothing
         Try
             If Not MapControl.dbEngine.UpdateDatabaseByDialectMapBlock(MapControl.DialectData) Then
                 MessageBox.Show("데이터베이스 쓰기에서 오류가 있습니다.")
                 Return False
             End If
-            Dim f As IO.StreamWriter
             f = IO.File.CreateText(fn)
 
             f.WriteLine(dialect.StandardWord)
@@ -268,6 +268,7 @@ Public Class frmMainChild
             f.Close()
             Return True
         Catch
+            If Not f Is Nothing Then f.Close()
             MessageBox.Show("지도파일의 쓰기에서 오류가 있습니다.")
             Return False
         End Try
@@ -284,14 +285,16 @@ Public Class frmMainChild
         Dim ds As DIALECT_INFO
         Dim sline As String
         Dim extent As MapObjects2.Rectangle = New MapObjects2.Rectangle()
+        Dim fs As IO.StreamReader = Nothing
         Try
-            Dim fs As IO.StreamReader = IO.File.OpenText(fn)
+            fs = IO.File.OpenText(fn)
             line = fs.ReadLine()
             MapControl.dbEngine.BuildDialectMapFromDatabase(line, MapControl.DialectData)
             line = fs.ReadLine()   ' [symbol]
             line = fs.ReadLine()
             i = 0
-            While line <> "[/SYMBOL]"
+            ' A file that ends before [/SYMBOL] ends the loop, and the extent read below fails.
+            While Not line Is Nothing AndAlso line <> "[/SYMBOL]"
                 ' If there are more pairs than words, the extra lines are consumed one per pass
                 ' without a paired read, until [/SYMBOL] is reached.
                 If (i < dialect.DialectWords.Count) Then
@@ -328,7 +331,8 @@ Public Class frmMainChild
             fs.ReadLine()
             fs.Close()
 
-        Catch ex As System.IO.FileLoadException
+        Catch ex As Exception
+            If Not fs Is Nothing Then fs.Close()
             MessageBox.Show("지도파일의 읽기에서 오류가 있습니다.")
             Return
         End Try
@@ -356,6 +360,7 @@ Public Class frmMainChild
         Cursor.Current = Cursors.Default
     End Sub
 
+    Private symbolFont As Font
     Public Sub ShowInfo()
         Dim ds As DIALECT_INFO
         Dim dfont As Font = New Font("Test", 20, FontStyle.Regular)
@@ -375,6 +380,7 @@ Public Class frmMainChild
 
                 lvDialectInfo.Items.Add(ds.DialectWord)
                 itemi = lvDialectInfo.Items(lvDialectInfo.Items.Count - 1)
+                itemi.Tag = ds
                 itemi.SubItems.Add(CStr(ds.UsedFreq))
 
                 ' SnapSymbol is shown as a character in the symbol font. Convert.ToChar throws for
@@ -389,7 +395,9 @@ Public Class frmMainChild
                 End If
             End If
         Next
-        dfont.Dispose()
+        ' The new rows draw with dfont, so it is the font of the rows cleared above that is released.
+        If Not symbolFont Is Nothing Then symbolFont.Dispose()
+        symbolFont = dfont
     End Sub
 
     Private Sub txtDistrict_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDistrict.TextChanged
@@ -532,7 +540,7 @@ Public Class frmMainChild
     Private Sub lvDialectInfo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvDialectInfo.SelectedIndexChanged
         If lvDialectInfo.SelectedIndices.Count = 0 Then Return
         Dim di As DIALECT_INFO
-        di = CType(MapControl.DialectData.DialectWords(lvDialectInfo.SelectedIndices.Item(0)), DIALECT_INFO)
+        di = CType(lvDialectInfo.SelectedItems(0).Tag, DIALECT_INFO)
         comboAdditionalInfo.Items.Clear()
 
         If di.SupInfoPaths.Count = 0 Then

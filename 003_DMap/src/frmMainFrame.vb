@@ -106,7 +106,7 @@ Public Class frmMainFrame
 
         Dim ImageMine As Image
         ' The view is always rendered at a fixed 1000 x 1000 pixels, whatever size the window is.
-        ImageMine = Image.FromHbitmap(New Bitmap(1000, 1000).GetHbitmap())
+        ImageMine = New Bitmap(1000, 1000, Imaging.PixelFormat.Format32bppRgb)
         Dim g As Graphics = Graphics.FromImage(ImageMine)
         Dim hDC As System.IntPtr
         hDC = g.GetHdc()
@@ -128,9 +128,9 @@ Public Class frmMainFrame
           Case 4
             ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Gif)
           Case 5
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Emf)
+            SaveMetafile(ImageMine, SaveControlDialog.FileName, False)
           Case 6
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Wmf)
+            SaveMetafile(ImageMine, SaveControlDialog.FileName, True)
         End Select
         ImageMine.Dispose()
         g.Dispose()
@@ -139,6 +139,60 @@ Public Class frmMainFrame
     End If
     SaveControlDialog.Dispose()
 
+  End Sub
+
+  ''' <summary>
+  ''' GDI+ has no EMF or WMF encoder, so the image is written as a metafile whose one drawing record
+  ''' stretches the image's device-independent bitmap (its BMP encoding less the 14-byte file
+  ''' header) over a frame of the image's size in pixels at 96 per inch.
+  ''' </summary>
+  Private Shared Sub SaveMetafile(ByVal image As Image, ByVal fileName As String, ByVal wmf As Boolean)
+    Dim bmp() As Byte
+    Using encoded As New IO.MemoryStream
+      image.Save(encoded, System.Drawing.Imaging.ImageFormat.Bmp)
+      bmp = encoded.ToArray()
+    End Using
+    Dim dib(bmp.Length - 15) As Byte
+    Array.Copy(bmp, 14, dib, 0, dib.Length)
+    Dim bmiSize As Integer = BitConverter.ToInt32(bmp, 10) - 14
+    Dim w As Integer = image.Width, h As Integer = image.Height
+    Dim f As New IO.BinaryWriter(IO.File.Create(fileName))
+    If wmf Then
+      ' Placeable header, then its checksum: the XOR of its ten words.
+      Dim sum As UShort = 0
+      For Each word As UShort In New UShort() {&HCDD7US, &H9AC6US, 0, 0, 0, CUShort(w), CUShort(h), 96, 0, 0}
+        f.Write(word)
+        sum = sum Xor word
+      Next
+      f.Write(sum)
+      ' Sizes in words: the header, window origin and extent, STRETCHDIB and end of file.
+      Dim stretchWords As Integer = 14 + dib.Length \ 2
+      f.Write(CShort(1)) : f.Write(CShort(9)) : f.Write(CShort(&H300))
+      f.Write(9 + 5 + 5 + stretchWords + 3) : f.Write(CShort(0)) : f.Write(stretchWords) : f.Write(CShort(0))
+      f.Write(5) : f.Write(CShort(&H20B)) : f.Write(CShort(0)) : f.Write(CShort(0))
+      f.Write(5) : f.Write(CShort(&H20C)) : f.Write(CShort(h)) : f.Write(CShort(w))
+      ' SRCCOPY of the whole bitmap, its colours given as RGB values, onto the whole frame.
+      f.Write(stretchWords) : f.Write(CShort(&HF43)) : f.Write(&HCC0020)
+      For Each value As Short In New Short() {0, CShort(h), CShort(w), 0, 0, CShort(h), CShort(w), 0, 0}
+        f.Write(value)
+      Next
+      f.Write(dib)
+      f.Write(3) : f.Write(CShort(0))
+    Else
+      ' EMR_HEADER (bounds in pixels, frame in hundredths of a millimetre, signature " EMF", three
+      ' records, one handle), EMR_STRETCHDIBITS with the bitmap at offset 80, and EMR_EOF.
+      Dim stretchSize As Integer = 80 + dib.Length
+      For Each value As Integer In New Integer() {1, 88, 0, 0, w - 1, h - 1, 0, 0, (w - 1) * 2540 \ 96, (h - 1) * 2540 \ 96, _
+          &H464D4520, &H10000, 88 + stretchSize + 20, 3, 1, 0, 0, 0, 960, 960, 254, 254, _
+          81, stretchSize, 0, 0, w - 1, h - 1, 0, 0, 0, 0, w, h, 80, bmiSize, 80 + bmiSize, dib.Length - bmiSize, 0, &HCC0020, w, h}
+        f.Write(value)
+      Next
+      f.Write(dib)
+      For Each value As Integer In New Integer() {14, 20, 0, 16, 20}
+        f.Write(value)
+      Next
+    End If
+    f.Close()
   End Sub
 
   ''' <summary>
@@ -506,7 +560,7 @@ Public Class frmMainFrame
 
         Dim ImageMine As Image
         ' A larger canvas than the single-view export, at 2500 x 2500 pixels.
-        ImageMine = Image.FromHbitmap(New Bitmap(2500, 2500).GetHbitmap())
+        ImageMine = New Bitmap(2500, 2500, Imaging.PixelFormat.Format32bppRgb)
         Dim g As Graphics = Graphics.FromImage(ImageMine)
         Dim hDC As System.IntPtr
         hDC = g.GetHdc()
@@ -526,9 +580,9 @@ Public Class frmMainFrame
           Case 4
             ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Gif)
           Case 5
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Emf)
+            SaveMetafile(ImageMine, SaveControlDialog.FileName, False)
           Case 6
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Wmf)
+            SaveMetafile(ImageMine, SaveControlDialog.FileName, True)
         End Select
         ImageMine.Dispose()
         g.Dispose()

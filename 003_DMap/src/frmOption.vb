@@ -36,6 +36,7 @@ Public Class frmOption
             chkUseAutoSave.CheckState = CheckState.Unchecked
         End If
         txtDBPath.Text = config.DBPath
+        chkUseAutoSave_CheckedChanged(chkUseAutoSave, EventArgs.Empty)
     End Sub
 
     Public Sub SaveConfig()
@@ -64,17 +65,16 @@ Public Class frmOption
     End Sub
 
     ''' <summary>
-    ''' Fires only on a state change, so ViewConfig setting the current state leaves these controls
-    ''' untouched.
+    ''' Fires only on a state change, so ViewConfig also calls it for the state it sets.
     ''' </summary>
     Private Sub chkUseAutoSave_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUseAutoSave.CheckedChanged
         If chkUseAutoSave.CheckState = CheckState.Checked Then
             Label1.Enabled = True
-            Label1.Enabled = True
+            Label2.Enabled = True
             udSaveInterval.Enabled = True
         Else
             Label1.Enabled = False
-            Label1.Enabled = False
+            Label2.Enabled = False
             udSaveInterval.Enabled = False
         End If
     End Sub

@@ -158,6 +158,15 @@ Public Class DialectInfoTests
         child.lvDialectInfo.Items(1).Selected = True
         Settle()
         Assert.Equal("oksusu.wav" & vbLf & "Stopped", child.Player.Text)
+
+        ' A word without text gets no row, so each row still lists its own word's files, and the
+        ' rows' symbol font stays usable.
+        Words.Insert(0, New DIALECT_INFO With {.DialectWord = "", .SupInfoPaths = New ArrayList, .DistrictCodes = New ArrayList})
+        child.ShowInfo()
+        child.lvDialectInfo.Items(0).Selected = True
+        Settle()
+        Assert.Equal({"\media\oksusu.wav", "\media\other.wav"}, child.comboAdditionalInfo.Items.Cast(Of Object).ToArray())
+        Assert.True(child.lvDialectInfo.Items(0).SubItems(2).Font.GetHeight() > 0)
         ' Dispose then closes the window with this word still selected.
     End Sub
 End Class

@@ -224,6 +224,18 @@ Public Class DialectMapTests
         Assert.Equal(saved, Symbols(opened))
         Assert.Equal(0.2, opened.MapControl.ZoomFactor)
         Assert.Equal({center.X, center.Y}, {opened.Map.Extent.Center.X, opened.Map.Extent.Center.Y})
+
+        ' A file cut off in its symbols, and a missing one (as a start argument may name it), show
+        ' the read error.
+        IO.File.WriteAllLines(path, {"옥수수", "[SYMBOL]", "65"})
+        For Each name As String In {path, path & ".missing"}
+            Dim message As String = Nothing
+            Answer(Sub(box)
+                       message = MessageOf(box)
+                       box.DialogResult = DialogResult.OK
+                   End Sub, Sub() frame.OpenDiaFile(name))
+            Assert.Equal("지도파일의 읽기에서 오류가 있습니다.", message)
+        Next
     End Sub
 
     <Fact>

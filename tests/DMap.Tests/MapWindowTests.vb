@@ -151,11 +151,14 @@ Public Class MapWindowTests
         Dim child As frmMainChild = NewMap()
         Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
         Dim extensions() As String = {"bmp", "jpg", "tiff", "gif", "emf", "wmf"}
+        Dim formats() As Imaging.ImageFormat = {Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Tiff,
+                                                Imaging.ImageFormat.Gif, Imaging.ImageFormat.Emf, Imaging.ImageFormat.Wmf}
         For format As Integer = 1 To 6
             Dim path As String = IO.Path.Combine(dir, "view." & extensions(format - 1))
             Answer(Pick(path, format), Sub() Choose(frame, "파일", "지도이미지 저장"))
             Using saved As Image = Image.FromFile(path)
                 Assert.Equal(New Size(1000, 1000), saved.Size)
+                Assert.Equal(formats(format - 1), saved.RawFormat)
             End Using
         Next
 

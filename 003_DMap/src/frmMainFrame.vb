@@ -672,7 +672,7 @@ Public Class frmMainFrame
 
   Private Sub mnuOpenImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenImage.Click
     Dim fImage As New ImageView
-    Dim fg As Bitmap
+    Dim fg As Image
     Dim ofg As New OpenFileDialog
     fImage.MdiParent = Me
     ' The viewer window is shown before the file is chosen. On Cancel it is disposed again, so no

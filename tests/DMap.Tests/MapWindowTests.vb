@@ -175,5 +175,9 @@ Public Class MapWindowTests
         End Using
         Assert.Equal(view.Left, child.Map.Extent.Left)
         Assert.Equal(0.35, child.MapControl.ZoomFactor)
+
+        ' A metafile opens in the map image viewer too.
+        Answer(Pick(IO.Path.Combine(dir, "view.emf")), Sub() Choose(frame, "파일", "지도이미지 불러오기"))
+        Assert.Equal("1000 X 1000", CType(frame.ActiveMdiChild, ImageView).Label7.Text)
     End Sub
 End Class

@@ -152,8 +152,7 @@ Public Class frmMainFrame
       image.Save(encoded, System.Drawing.Imaging.ImageFormat.Bmp)
       bmp = encoded.ToArray()
     End Using
-    Dim dib(bmp.Length - 15) As Byte
-    Array.Copy(bmp, 14, dib, 0, dib.Length)
+    Dim dibSize As Integer = bmp.Length - 14
     Dim bmiSize As Integer = BitConverter.ToInt32(bmp, 10) - 14
     Dim w As Integer = image.Width, h As Integer = image.Height
     Dim f As New IO.BinaryWriter(IO.File.Create(fileName))
@@ -166,7 +165,7 @@ Public Class frmMainFrame
       Next
       f.Write(sum)
       ' Sizes in words: the header, window origin and extent, STRETCHDIB and end of file.
-      Dim stretchWords As Integer = 14 + dib.Length \ 2
+      Dim stretchWords As Integer = 14 + dibSize \ 2
       f.Write(CShort(1)) : f.Write(CShort(9)) : f.Write(CShort(&H300))
       f.Write(9 + 5 + 5 + stretchWords + 3) : f.Write(CShort(0)) : f.Write(stretchWords) : f.Write(CShort(0))
       f.Write(5) : f.Write(CShort(&H20B)) : f.Write(CShort(0)) : f.Write(CShort(0))
@@ -176,18 +175,18 @@ Public Class frmMainFrame
       For Each value As Short In New Short() {0, CShort(h), CShort(w), 0, 0, CShort(h), CShort(w), 0, 0}
         f.Write(value)
       Next
-      f.Write(dib)
+      f.Write(bmp, 14, dibSize)
       f.Write(3) : f.Write(CShort(0))
     Else
       ' EMR_HEADER (bounds in pixels, frame in hundredths of a millimetre, signature " EMF", three
       ' records, one handle), EMR_STRETCHDIBITS with the bitmap at offset 80, and EMR_EOF.
-      Dim stretchSize As Integer = 80 + dib.Length
+      Dim stretchSize As Integer = 80 + dibSize
       For Each value As Integer In New Integer() {1, 88, 0, 0, w - 1, h - 1, 0, 0, (w - 1) * 2540 \ 96, (h - 1) * 2540 \ 96, _
           &H464D4520, &H10000, 88 + stretchSize + 20, 3, 1, 0, 0, 0, 960, 960, 254, 254, _
-          81, stretchSize, 0, 0, w - 1, h - 1, 0, 0, 0, 0, w, h, 80, bmiSize, 80 + bmiSize, dib.Length - bmiSize, 0, &HCC0020, w, h}
+          81, stretchSize, 0, 0, w - 1, h - 1, 0, 0, 0, 0, w, h, 80, bmiSize, 80 + bmiSize, dibSize - bmiSize, 0, &HCC0020, w, h}
         f.Write(value)
       Next
-      f.Write(dib)
+      f.Write(bmp, 14, dibSize)
       For Each value As Integer In New Integer() {14, 20, 0, 16, 20}
         f.Write(value)
       Next

@@ -237,7 +237,7 @@ namespace MapObjects2
     {
     }
 
-    [ComVisible(false), TypeLibType((short)16)]
+    [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface _DMapEvents_Event
     {
     }

@@ -55,7 +55,7 @@ namespace MapObjects2
         double Height { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
     }
 
-    [ComImport, ClassInterface((short)0), Guid("1D8F3E51-6B7A-4C2E-9A55-0C4E8F7B2D93"), TypeLibType((short)2)]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("1D8F3E51-6B7A-4C2E-9A55-0C4E8F7B2D93"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class TextSymbolClass : IMoTextSymbol, TextSymbol
     {
         [DispId(1)]

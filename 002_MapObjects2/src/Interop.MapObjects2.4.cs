@@ -128,7 +128,7 @@ namespace MapObjects2
         [
         DispId(0)]
         [
-        TypeLibFunc(64)]
+        TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.BStr)]
         [
         MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -441,7 +441,7 @@ namespace MapObjects2
         [
         DispId(0)]
         [
-        TypeLibFunc(64)]
+        TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.IDispatch)]
         [
         MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]

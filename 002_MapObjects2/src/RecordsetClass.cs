@@ -9,9 +9,9 @@ namespace MapObjects2
     /// Runtime-callable wrapper for the COM recordset class; every member is extern, so calls cross
     /// into the COM object and HRESULT failures surface as managed exceptions.
     /// </summary>
-    [ComImport, ClassInterface((short)0)]
+    [ComImport, ClassInterface(ClassInterfaceType.None)]
     [Guid("9BD6A65A-CE75-11D1-AF04-204C4F4F5020")]
-    [TypeLibType((short)2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [DefaultMember("IMoFields")]
     public class RecordsetClass : IMoRecordset, Recordset
     {

@@ -8,7 +8,7 @@ namespace MapObjects2
     /// Wrapper for the COM rectangle; the geometry methods take shapes as IDispatch, so any COM
     /// shape object can be passed.
     /// </summary>
-    [ComImport, ClassInterface((short)0), Guid("9BD6A658-CE75-11D1-AF04-204C4F4F5020"), TypeLibType((short)2)]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("9BD6A658-CE75-11D1-AF04-204C4F4F5020"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class RectangleClass : IMoRectangle, Rectangle
     {
         [DispId(1)]

@@ -7,7 +7,7 @@ namespace MapObjects2
     /// <summary>
     /// Wrapper for the COM address standardizer.
     /// </summary>
-    [ComImport, ClassInterface((short)0), TypeLibType((short)2), Guid("2637C6F4-0472-11D2-909C-00600826393D")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("2637C6F4-0472-11D2-909C-00600826393D")]
     public class StandardizerClass : IMoStandardizer, Standardizer
     {
         /// <summary>

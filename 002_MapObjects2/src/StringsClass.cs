@@ -8,7 +8,7 @@ namespace MapObjects2
     /// <summary>
     /// COM string list; the hidden _Item at DispId 0 is the default member, so indexing reaches it.
     /// </summary>
-    [ComImport, ClassInterface((short)0), TypeLibType((short)2), Guid("9BD6A673-CE75-11D1-AF04-204C4F4F5020"), DefaultMember("_Item")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("9BD6A673-CE75-11D1-AF04-204C4F4F5020"), DefaultMember("_Item")]
     public class StringsClass : IMoStrings, Strings
     {
         [DispId(1)]
@@ -59,7 +59,7 @@ namespace MapObjects2
         /// TypeLibFunc 64 marks this member hidden; it stays as the DispId 0 default value used for
         /// indexing.
         /// </summary>
-        [DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc((short)64)][return: MarshalAs(UnmanagedType.BStr)]
+        [DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string _Item([MarshalAs(UnmanagedType.Struct)] object Item);
     }
 }

@@ -7,7 +7,7 @@ namespace MapObjects2
     /// <summary>
     /// Wrapper for a COM table.
     /// </summary>
-    [ComImport, ClassInterface((short)0), TypeLibType((short)2), Guid("9BD6A686-CE75-11D1-AF04-204C4F4F5020")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("9BD6A686-CE75-11D1-AF04-204C4F4F5020")]
     public class TableClass : IMoTable, Table
     {
         /// <summary>

@@ -8,7 +8,7 @@ namespace MapObjects2
     /// Describes the fields of a new table; every property is indexed by a zero-based short field
     /// position.
     /// </summary>
-    [ComImport, ClassInterface((short)0), TypeLibType((short)2), Guid("9BD6A68B-CE75-11D1-AF04-204C4F4F5020")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("9BD6A68B-CE75-11D1-AF04-204C4F4F5020")]
     public class TableDescClass : IMoTableDesc, TableDesc
     {
         /// <summary>

@@ -61,7 +61,7 @@ namespace MapObjects2
     /// The COM coclass for a collection of parts. ComImport with InternalCall extern methods means
     /// every call is dispatched to the component; there is no managed body to change.
     /// </summary>
-    [ComImport, Guid("9BD6A697-CE75-11D1-AF04-204C4F4F5020"), TypeLibType((short) 2), DefaultMember("_Item"), ClassInterface((short) 0)]
+    [ComImport, Guid("9BD6A697-CE75-11D1-AF04-204C4F4F5020"), TypeLibType(TypeLibTypeFlags.FCanCreate), DefaultMember("_Item"), ClassInterface(ClassInterfaceType.None)]
     public class PartsClass : IMoParts, Parts
     {
         // Methods
@@ -86,9 +86,9 @@ namespace MapObjects2
         public virtual extern object Item([MarshalAs(UnmanagedType.Struct)] object Item);
         /// <summary>
         /// _Item is the DispId 0 default member that DefaultMember names for indexer-style access.
-        /// TypeLibFunc 0x40 hides it in the type library; it takes the same argument as Item.
+        /// FHidden hides it in the type library; it takes the same argument as Item.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc((short) 0x40), DispId(0)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0)]
         [return: MarshalAs(UnmanagedType.IDispatch)]
         public virtual extern object _Item([MarshalAs(UnmanagedType.Struct)] object Item);
     }
@@ -97,7 +97,7 @@ namespace MapObjects2
     /// The COM coclass for a single point. Its geometry operations take and return IDispatch
     /// shapes, so the concrete result type is known only at runtime.
     /// </summary>
-    [ClassInterface((short) 0), TypeLibType((short) 2), ComImport, Guid("9BD6A65C-CE75-11D1-AF04-204C4F4F5020")]
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport, Guid("9BD6A65C-CE75-11D1-AF04-204C4F4F5020")]
     public class PointClass : IMoPoint, Point
     {
         [DispId(1)]
@@ -137,7 +137,7 @@ namespace MapObjects2
     /// Points uses int indices, so its positions are not limited to the short range that PartsClass
     /// uses.
     /// </summary>
-    [ClassInterface((short) 0), DefaultMember("_Item"), ComImport, TypeLibType((short) 2), Guid("9BD6A666-CE75-11D1-AF04-204C4F4F5020")]
+    [ClassInterface(ClassInterfaceType.None), DefaultMember("_Item"), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("9BD6A666-CE75-11D1-AF04-204C4F4F5020")]
     public class PointsClass : IMoPoints, Points
     {
         // Methods
@@ -183,7 +183,7 @@ namespace MapObjects2
         /// This is the hidden default member for indexing, like the one in PartsClass, but here it
         /// returns a typed Point.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0), TypeLibFunc((short) 0x40)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern Point _Item([MarshalAs(UnmanagedType.Struct)] object Item);
     }
@@ -265,7 +265,7 @@ namespace MapObjects2
     /// Only the layer methods starting at DispId 0x16 are declared here; the DispIds must match the
     /// interface, or the calls bind to the wrong member.
     /// </summary>
-    [Guid("9BD6A656-CE75-11D1-AF04-204C4F4F5020"), ClassInterface((short) 0), ComImport, TypeLibType((short) 2)]
+    [Guid("9BD6A656-CE75-11D1-AF04-204C4F4F5020"), ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class MapLayerClass : IMoMapLayer, MapLayer
     {
         [DispId(1)]
@@ -314,7 +314,7 @@ namespace MapObjects2
     /// The COM coclass for place-name lookup. Names are marshalled as BSTR, and the results come
     /// back as the component's Points and Strings collections.
     /// </summary>
-    [ComImport, Guid("9BD6A695-CE75-11D1-AF04-204C4F4F5020"), TypeLibType((short) 2), ClassInterface((short) 0)]
+    [ComImport, Guid("9BD6A695-CE75-11D1-AF04-204C4F4F5020"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
     public class PlaceLocatorClass : IMoPlaceLocator, PlaceLocator
     {
         // Methods

@@ -19,7 +19,7 @@ Partial Class DialectInfo
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents btnOK As System.Windows.Forms.Button
-    Friend WithEvents btnCalcel As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents Player As AxWMPLib.AxWindowsMediaPlayer
     Friend WithEvents lstView As GlacialComponents.Controls.GlacialList
     Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
@@ -117,7 +117,7 @@ Partial Class DialectInfo
         Dim GlacialSubItem69 As GlacialComponents.Controls.GLSubItem = New GlacialComponents.Controls.GLSubItem
         Dim GlacialSubItem70 As GlacialComponents.Controls.GLSubItem = New GlacialComponents.Controls.GLSubItem
         Me.btnOK = New System.Windows.Forms.Button
-        Me.btnCalcel = New System.Windows.Forms.Button
+        Me.btnCancel = New System.Windows.Forms.Button
         Me.Player = New AxWMPLib.AxWindowsMediaPlayer
         Me.lstView = New GlacialComponents.Controls.GlacialList
         Me.ColorDialog1 = New System.Windows.Forms.ColorDialog
@@ -134,15 +134,15 @@ Partial Class DialectInfo
         Me.btnOK.TabIndex = 61
         Me.btnOK.Text = "설   정"
         '
-        'btnCalcel
+        'btnCancel
         '
-        Me.btnCalcel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnCalcel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.btnCalcel.Location = New System.Drawing.Point(528, 304)
-        Me.btnCalcel.Name = "btnCalcel"
-        Me.btnCalcel.Size = New System.Drawing.Size(112, 24)
-        Me.btnCalcel.TabIndex = 60
-        Me.btnCalcel.Text = "취   소"
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.btnCancel.Location = New System.Drawing.Point(528, 304)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(112, 24)
+        Me.btnCancel.TabIndex = 60
+        Me.btnCancel.Text = "취   소"
         '
         'Player
         '
@@ -806,7 +806,7 @@ Partial Class DialectInfo
         Me.ClientSize = New System.Drawing.Size(778, 342)
         Me.Controls.Add(Me.lstView)
         Me.Controls.Add(Me.btnOK)
-        Me.Controls.Add(Me.btnCalcel)
+        Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.Player)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False

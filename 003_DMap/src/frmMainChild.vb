@@ -83,7 +83,7 @@ Public Class frmMainChild
         End If
     End Sub
 
-    Public Sub ViewCation()
+    Public Sub ViewCaption()
         Dim mainFrame As frmMainFrame = Me.Parent.Parent
         ' District names follow the mnuSymColor menu check.
         If Me.MapControl.ViewDistrictName <> mainFrame.mnuSymColor.Checked Then
@@ -216,8 +216,6 @@ Public Class frmMainChild
         ' The initial view is zoomed to 0.35 around the full extent's center.
         Me.MapControl.ZoomFactor = 0.35
 
-        Dim mrect As New MapObjects2.Rectangle
-        mrect = Map.FullExtent
         Me.MapControl.ZoomMap(MapControl.ZoomFactor, Map.FullExtent.Center)
 
     End Sub
@@ -283,7 +281,6 @@ Public Class frmMainChild
         Dim i As Integer
         Dim dialect As DIALECT_MAP_BLOCK = MapControl.DialectData
         Dim ds As DIALECT_INFO
-        Dim sline As String
         Dim extent As MapObjects2.Rectangle = New MapObjects2.Rectangle()
         Dim fs As IO.StreamReader = Nothing
         Try
@@ -300,8 +297,7 @@ Public Class frmMainChild
                 If (i < dialect.DialectWords.Count) Then
                     ds = CType(dialect.DialectWords.Item(i), DIALECT_INFO)
                     ds.SnapSymbol = CInt(line)
-                    sline = fs.ReadLine()
-                    ds.SymbolColor = CInt(sline)
+                    ds.SymbolColor = CInt(fs.ReadLine())
                 End If
                 i = i + 1
                 line = fs.ReadLine()
@@ -365,7 +361,7 @@ Public Class frmMainChild
         Dim ds As DIALECT_INFO
         Dim dfont As Font = New Font("Test", 20, FontStyle.Regular)
         Dim itemi As ListViewItem
-        Dim itemsi As New ListViewItem.ListViewSubItem
+        Dim itemsi As ListViewItem.ListViewSubItem
         Dim pmenuitem As MenuItem
 
         txtSWord.Text = MapControl.DialectData.StandardWord
@@ -443,7 +439,7 @@ Public Class frmMainChild
         ViewMount()
     End Sub
 
-    Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindByDistrict.Click
+    Private Sub btnFindByDistrict_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindByDistrict.Click
         lstFindResultDistrict.Items.Clear()
         Dim ly As MapLayer = Me.Map.Layers.Item("A_District")
         ' Quotes are doubled so the text stays inside the string literal. The % wildcards match
@@ -455,7 +451,7 @@ Public Class frmMainChild
         End If
         Dim str As String
         While Not rc.EOF
-            str = CStr(rc.Fields.Item("name").ValueAsString)
+            str = rc.Fields.Item("name").ValueAsString
             lstFindResultDistrict.Items.Add(str)
             rc.MoveNext()
         End While
@@ -464,7 +460,7 @@ Public Class frmMainChild
     Private Sub txtFindDistrict_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFindDistrict.KeyPress
         ' The Enter key's character code equals Keys.Enter (13).
         If Asc(e.KeyChar) = Keys.Enter Then
-            btnFind_Click(Me, New EventArgs)
+            btnFindByDistrict_Click(Me, New EventArgs)
         End If
     End Sub
 
@@ -496,7 +492,7 @@ Public Class frmMainChild
 
             ' Selected as a click on the map selects it: the name, the code in Tag (which
             ' PopupMenuSelected and lstDialectList_KeyUp use) and the dialects used there.
-            Dim code As String = CStr(rc.Fields.Item("objectcode").ValueAsString)
+            Dim code As String = rc.Fields.Item("objectcode").ValueAsString
             MapControl_SelectedDistrict(MapControl.DialectData.GetUsedDialect(code), Me.MapControl.GetDistrictName(code, ly), code)
         End If
     End Sub
@@ -566,7 +562,7 @@ Public Class frmMainChild
             pt.X = 0
             pt.Y = 0
             ' Opens at the button's top-left corner.
-            btnAddDialect.ContextMenu.Show(CType(btnAddDialect, Windows.Forms.Control), pt)
+            btnAddDialect.ContextMenu.Show(btnAddDialect, pt)
         End If
     End Sub
 
@@ -649,7 +645,7 @@ Public Class frmMainChild
             Dim rc As Recordset = ly.SearchExpression("objectcode = '" & Replace(districtCodes(i), "'", "''") & "'")
             ' Codes with no matching district feature are skipped.
             If Not rc.EOF Then
-                Dim districtName As String = CStr(rc.Fields.Item("name").ValueAsString)
+                Dim districtName As String = rc.Fields.Item("name").ValueAsString
                 lstFindResultDistrict.Items.Add(districtName)
             End If
         Next
@@ -661,7 +657,7 @@ Public Class frmMainChild
         End If
     End Sub
 
-    Private Sub MapControl_MouseMove1(ByVal sender As Object, ByVal e As AxMapObjects2._DMapEvents_MouseMoveEvent) Handles MapControl.MouseMove
+    Private Sub MapControl_MouseMove(ByVal sender As Object, ByVal e As AxMapObjects2._DMapEvents_MouseMoveEvent) Handles MapControl.MouseMove
 
         Dim mainframe As frmMainFrame = CType(Me.Parent.Parent, frmMainFrame)
         Dim Pt As MapObjects2.Point = MapControl.axMap.ToMapPoint(e.x, e.y)
@@ -683,19 +679,19 @@ Public Class frmMainChild
     End Sub
 
     Private Sub VScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar1.Scroll
-        Me.Panel1.Top = 0 - CInt(e.NewValue)
+        Me.Panel1.Top = 0 - e.NewValue
     End Sub
 
     Private Sub HScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
-        Me.Panel1.Left = 0 - CInt(e.NewValue)
+        Me.Panel1.Left = 0 - e.NewValue
     End Sub
 
     Private Sub VScrollBar2_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScrollBar2.Scroll
-        Me.Panel2.Top = 0 - CInt(e.NewValue)
+        Me.Panel2.Top = 0 - e.NewValue
     End Sub
 
     Private Sub HScrollBar2_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar2.Scroll
-        Me.Panel2.Left = 0 - CInt(e.NewValue)
+        Me.Panel2.Left = 0 - e.NewValue
     End Sub
 
     Private Sub Splitter1_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles Splitter1.SplitterMoved

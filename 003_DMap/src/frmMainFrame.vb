@@ -104,10 +104,10 @@ Public Class frmMainFrame
         Dim mainChild As frmMainChild
         mainChild = ActiveMdiChild
 
-        Dim ImageMine As Image
+        Dim mapImage As Image
         ' The view is always rendered at a fixed 1000 x 1000 pixels, whatever size the window is.
-        ImageMine = New Bitmap(1000, 1000, Imaging.PixelFormat.Format32bppRgb)
-        Dim g As Graphics = Graphics.FromImage(ImageMine)
+        mapImage = New Bitmap(1000, 1000, Imaging.PixelFormat.Format32bppRgb)
+        Dim g As Graphics = Graphics.FromImage(mapImage)
         Dim hDC As System.IntPtr
         hDC = g.GetHdc()
         mainChild.MapControl.axMap.OutputMap(hDC.ToInt32)
@@ -120,19 +120,19 @@ Public Class frmMainFrame
         ' adding a filter entry means updating these cases to match.
         Select Case SaveControlDialog.FilterIndex
           Case 1
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
           Case 2
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
           Case 3
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
           Case 4
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Gif)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Gif)
           Case 5
-            SaveMetafile(ImageMine, SaveControlDialog.FileName, False)
+            SaveMetafile(mapImage, SaveControlDialog.FileName, False)
           Case 6
-            SaveMetafile(ImageMine, SaveControlDialog.FileName, True)
+            SaveMetafile(mapImage, SaveControlDialog.FileName, True)
         End Select
-        ImageMine.Dispose()
+        mapImage.Dispose()
         g.Dispose()
 
       End If
@@ -540,50 +540,50 @@ Public Class frmMainFrame
 
         Dim mainChild As frmMainChild
         mainChild = ActiveMdiChild
-        Dim buffer As MapObjects2.Rectangle
+        Dim districtExtent As MapObjects2.Rectangle
         ' The whole-map export frames the extent of the "A_District" layer rather than the current
         ' view.
-        buffer = mainChild.Map.Layers.Item("A_District").Extent
+        districtExtent = mainChild.Map.Layers.Item("A_District").Extent
 
 
-        Dim worldExt As MapObjects2.Rectangle
-        worldExt = mainChild.Map.Extent
+        Dim viewExtent As MapObjects2.Rectangle
+        viewExtent = mainChild.Map.Extent
 
 
         ' The zoom factor and extent are saved here and put back after rendering, so the user's
         ' view is unchanged once the export finishes.
-        Dim m As Double = mainChild.MapControl.ZoomFactor
+        Dim zoomFactor As Double = mainChild.MapControl.ZoomFactor
         mainChild.MapControl.ZoomFactor = 0.1
 
-        mainChild.Map.Extent = buffer
+        mainChild.Map.Extent = districtExtent
 
-        Dim ImageMine As Image
+        Dim mapImage As Image
         ' A larger canvas than the single-view export, at 2500 x 2500 pixels.
-        ImageMine = New Bitmap(2500, 2500, Imaging.PixelFormat.Format32bppRgb)
-        Dim g As Graphics = Graphics.FromImage(ImageMine)
+        mapImage = New Bitmap(2500, 2500, Imaging.PixelFormat.Format32bppRgb)
+        Dim g As Graphics = Graphics.FromImage(mapImage)
         Dim hDC As System.IntPtr
         hDC = g.GetHdc()
         mainChild.MapControl.axMap.OutputMap(hDC.ToInt32)
         g.ReleaseHdc(hDC)
         ' The view is restored before the file is written, so the map returns to its previous
         ' state even while the save is still pending.
-        mainChild.Map.Extent = worldExt ' 현재 줌 리턴하게 수정
-        mainChild.MapControl.ZoomFactor = m
+        mainChild.Map.Extent = viewExtent ' 현재 줌 리턴하게 수정
+        mainChild.MapControl.ZoomFactor = zoomFactor
         Select Case SaveControlDialog.FilterIndex
           Case 1
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
           Case 2
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
           Case 3
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Tiff)
           Case 4
-            ImageMine.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Gif)
+            mapImage.Save(SaveControlDialog.FileName, System.Drawing.Imaging.ImageFormat.Gif)
           Case 5
-            SaveMetafile(ImageMine, SaveControlDialog.FileName, False)
+            SaveMetafile(mapImage, SaveControlDialog.FileName, False)
           Case 6
-            SaveMetafile(ImageMine, SaveControlDialog.FileName, True)
+            SaveMetafile(mapImage, SaveControlDialog.FileName, True)
         End Select
-        ImageMine.Dispose()
+        mapImage.Dispose()
         g.Dispose()
       End If
     End If
@@ -613,15 +613,15 @@ Public Class frmMainFrame
   End Sub
 
   Private Sub mnuRunSoundProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRunSoundProcess.Click
-    Dim NearProcessArray() As Process
-    NearProcessArray = Process.GetProcessesByName("TransMaker")
+    Dim transMakerProcesses() As Process
+    transMakerProcesses = Process.GetProcessesByName("TransMaker")
     ' UBound of an empty array is -1, so this branch runs only when no "TransMaker" process
     ' exists. Otherwise the first running instance is brought to the front instead of starting a
     ' second one.
-    If UBound(NearProcessArray) < 0 Then
+    If UBound(transMakerProcesses) < 0 Then
       Shell(Application.StartupPath + "\Programs\TransMaker.exe", AppWinStyle.MaximizedFocus)
     Else
-      AppActivate(NearProcessArray(0).Id)
+      AppActivate(transMakerProcesses(0).Id)
     End If
 
   End Sub
@@ -665,7 +665,7 @@ Public Class frmMainFrame
       Dim mainChild As frmMainChild
 
       mainChild = ActiveMdiChild
-      mainChild.ViewCation()
+      mainChild.ViewCaption()
     End If
   End Sub
 

@@ -66,7 +66,7 @@ Public Class DialectInfoTests
         Answer(Sub(f)
                    Dim dlg As DialectInfo = CType(f, DialectInfo)
                    edit(dlg)
-                   If ok Then dlg.btnOK.PerformClick() Else dlg.btnCalcel.PerformClick()
+                   If ok Then dlg.btnOK.PerformClick() Else dlg.btnCancel.PerformClick()
                End Sub, Sub() child.btnEditInfo.PerformClick())
         Settle()
     End Sub

@@ -104,10 +104,9 @@ namespace DialectDBEngine
 		//입력된 지역을 사용하는 방언들 가져오기
 		public string[] GetUsedDialect(string DistrictCode)
         {
-			string[] arrDialectWords;
 			string DialectString = "";
-			string stComema = ",";
-			char[] chComeam = stComema.ToCharArray();
+			string strComma = ",";
+			char[] chComma = strComma.ToCharArray();
             int i;
             foreach (DIALECT_INFO difOne in this.infoDialectWords)
             {
@@ -116,14 +115,13 @@ namespace DialectDBEngine
                     if (difOne.DistrictCodes[i].ToString() == DistrictCode)
                     {
                         DialectString += difOne.DialectWord;
-                        DialectString += stComema;
+                        DialectString += strComma;
                         break;
                     }
                 }
             }
-			DialectString = DialectString.Trim(chComeam);
-			arrDialectWords = DialectString.Split(chComeam);
-			return arrDialectWords;
+			DialectString = DialectString.Trim(chComma);
+			return DialectString.Split(chComma);
 		}
 		//입력된 어휘를 사용하는 지역들의 배열 가져오기...
 		public ArrayList GetUsedDistricts(string DialectString)
@@ -141,12 +139,12 @@ namespace DialectDBEngine
         // 심벌 및 컬러 초기화 (저장소에는 저장을 못하고 오직 초기화만 가능함...)
 		public void InitRndSymbol()
 		{
-            Random rndError;
-            rndError = new Random();
+            Random rnd;
+            rnd = new Random();
 			foreach(DIALECT_INFO difOne in this.DialectWords)
             {
-              	difOne.SnapSymbol = 5792 + rndError.Next(369);
-				difOne.SymbolColor = System.Drawing.Color.FromArgb(255, rndError.Next(255), rndError.Next(255), rndError.Next(255)).ToArgb();
+              	difOne.SnapSymbol = 5792 + rnd.Next(369);
+				difOne.SymbolColor = System.Drawing.Color.FromArgb(255, rnd.Next(255), rnd.Next(255), rnd.Next(255)).ToArgb();
             }
 		}
 
@@ -503,7 +501,7 @@ namespace DialectDBEngine
 					DIALECT_INFO dfOne = new DIALECT_INFO();
 					dfOne.DistrictCodes = new ArrayList();
 					dfOne.SupInfoPaths = new ArrayList();
-					dfOne.DialectWord = arrDiaWords[i].ToString();
+					dfOne.DialectWord = arrDiaWords[i];
 					dfOne.SnapSymbol = 0;
 					dfOne.UsedFreq = DialectWord2UsedFreq(dfOne.DialectWord);
 					
@@ -585,7 +583,7 @@ namespace DialectDBEngine
 
 
         // 데이터 베이스에 저장하기...
-        private void UpdateDialectDBCore(string strDWID, ArrayList strUpdateList, string strTableName, string strContents)
+        private void UpdateDialectDBCore(string strDWID, ArrayList arrValues, string strTableName, string strColumnName)
         {
 			//1단계 : 모두 지우기...
 			m_strSQLCode  = "DELETE FROM " + strTableName;
@@ -595,12 +593,12 @@ namespace DialectDBEngine
             m_cmdDelete.ExecuteNonQuery();
 
 			//2단계 : 삽입하기...
-            if (strUpdateList != null)
+            if (arrValues != null)
             {
-                foreach (object objOne in strUpdateList)
+                foreach (object objOne in arrValues)
                 {
                     m_strSQLCode  = "INSERT INTO " + strTableName + " ";
-                    m_strSQLCode += "(DWID, " + strContents + ") VALUES ";
+                    m_strSQLCode += "(DWID, " + strColumnName + ") VALUES ";
                     m_strSQLCode += "(" + strDWID + ", ?)";
                     m_cmdInsert.CommandText = m_strSQLCode;
                     m_cmdInsert.CommandType = CommandType.Text;

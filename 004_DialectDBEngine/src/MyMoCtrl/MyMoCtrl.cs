@@ -35,17 +35,17 @@ namespace MyMoCtrl
 			// The switch runs after either branch, so the pointer always follows the stored tool:
 			// 0 arrow, 1 zoom in, 2 zoom out, 3 pan, 4 rectangle zoom. Values outside 0..4 become
 			// 0.
-			set{	if( value <0 || value >4 )
-						m_toolStatus = 0;
+			set{	if( value <(int)ToolTypeConstants.toolSelect || value >(int)ToolTypeConstants.toolZoomRect )
+						m_toolStatus = (int)ToolTypeConstants.toolSelect;
 					else
 						m_toolStatus = value;
 						switch( m_toolStatus)
 						{
-							case 0: axMap.MousePointer = MousePointerConstants.moArrow; break;
-							case 1: axMap.MousePointer = MousePointerConstants.moZoomIn; break;
-							case 2: axMap.MousePointer = MousePointerConstants.moZoomOut; break;
-							case 3: axMap.MousePointer = MousePointerConstants.moPan; break;
-							case 4: axMap.MousePointer = MousePointerConstants.moCross; break;
+							case (int)ToolTypeConstants.toolSelect: axMap.MousePointer = MousePointerConstants.moArrow; break;
+							case (int)ToolTypeConstants.toolZoomIn: axMap.MousePointer = MousePointerConstants.moZoomIn; break;
+							case (int)ToolTypeConstants.toolZoomOut: axMap.MousePointer = MousePointerConstants.moZoomOut; break;
+							case (int)ToolTypeConstants.toolPan: axMap.MousePointer = MousePointerConstants.moPan; break;
+							case (int)ToolTypeConstants.toolZoomRect: axMap.MousePointer = MousePointerConstants.moCross; break;
 							default: axMap.MousePointer = MousePointerConstants.moArrow; break;
 						}
 
@@ -72,7 +72,7 @@ namespace MyMoCtrl
 		{
 			InitializeComponent();
 			this.axMap.Dock = System.Windows.Forms.DockStyle.Fill;
-			m_toolStatus = 0;
+			m_toolStatus = (int)ToolTypeConstants.toolSelect;
 			// A fresh control shows the full extent, so the zoom tools start from a factor of 1.
 			m_zoomFactor = 1.0;
 			// ZoomMap refuses any view narrower than this width in map units.
@@ -159,12 +159,12 @@ namespace MyMoCtrl
 			prevPointer = axMap.MousePointer;
 			// Pan needs the pan tool with no modifier, or Ctrl (shift mask 2) with the left button
 			// under any other tool.
-			if( (m_toolStatus == 3 && e.shift == 0) ||
-				(m_toolStatus != 3 && e.shift == 2 && e.button == 1)) 
+			if( (m_toolStatus == (int)ToolTypeConstants.toolPan && e.shift == 0) ||
+				(m_toolStatus != (int)ToolTypeConstants.toolPan && e.shift == 2 && e.button == 1)) 
 			{				
 				axMap.Pan();
 			}
-			else if( m_toolStatus == 4 && e.shift == 0 && e.button == 1	)
+			else if( m_toolStatus == (int)ToolTypeConstants.toolZoomRect && e.shift == 0 && e.button == 1	)
 			{
 				MapObjects2.Rectangle dragRect = axMap.TrackRectangle();
 				float ox = 0;
@@ -186,21 +186,21 @@ namespace MyMoCtrl
 			// this function makes the map to zoomin, zoomout
 			// when Shift+left button, it works like zoom in
 			// when Shift+right button, it works like zoom out
-			if( e.shift == 1 && e.button == 1 && m_toolStatus != 1)
+			if( e.shift == 1 && e.button == 1 && m_toolStatus != (int)ToolTypeConstants.toolZoomIn)
 			{
 				// The factor is the one last applied, so 0.5 becomes 0.4, and 0.4 times 1.25
 				// returns to 0.5.
 				ZoomMap( m_zoomFactor*0.8, e.x, e.y);
 			}
-			else if( e.shift == 1 && e.button == 2 && m_toolStatus != 2)
+			else if( e.shift == 1 && e.button == 2 && m_toolStatus != (int)ToolTypeConstants.toolZoomOut)
 			{
 				ZoomMap( m_zoomFactor*1.25, e.x, e.y);
 			}
-			else if( m_toolStatus == 1)
+			else if( m_toolStatus == (int)ToolTypeConstants.toolZoomIn)
 				ZoomMap( m_zoomFactor*0.8, e.x, e.y);
-			else if( m_toolStatus == 2)
+			else if( m_toolStatus == (int)ToolTypeConstants.toolZoomOut)
 				ZoomMap( m_zoomFactor*1.25, e.x, e.y);
-			else if( m_toolStatus == 3 || m_toolStatus == 4)
+			else if( m_toolStatus == (int)ToolTypeConstants.toolPan || m_toolStatus == (int)ToolTypeConstants.toolZoomRect)
 			{
 			}
 			else if( e.shift== 0 && e.button ==1)
@@ -208,12 +208,11 @@ namespace MyMoCtrl
 				/* 포인트 선택툴일경우 선택한 위치의 방언지점상에 마우스 포인터를 
 				 * 놓았을 경우 그 방언지점의 방언정보를 가져오는 코드 추가
 				*/
-				MapObjects2.Rectangle r = axMap.Extent;
 				/* 실제 대상면적은 화면위치에 해당하는 맵의 좌표에서 변환후 다시 설정한다. */
-				MapObjects2.Point e2 = (MapObjects2.Point)axMap.ToMapPoint( e.x, e.y );
+				MapObjects2.Point clickPoint = axMap.ToMapPoint( e.x, e.y );
 				MapLayer mlayer = (MapLayer)axMap.Layers.Item("A_District");
 				MapObjects2.Recordset sResult = mlayer.SearchShape(
-					e2,SearchMethodConstants.moPointInPolygon," ");
+					clickPoint,SearchMethodConstants.moPointInPolygon," ");
 				if( !sResult.EOF )
 				{
 					// Starting on the first record, Count-1 moves land on the last one, so when
@@ -226,8 +225,8 @@ namespace MyMoCtrl
 					MapObjects2.Polygon pg = (MapObjects2.Polygon)sResult.Fields.Item("shape").Value;
 					axMap.FlashShape(pg, 1);
 					/* Name 가져오기 ( ObjectCode 와 시도 이름 )*/
-					string name = (string)(sResult.Fields.Item("name").ValueAsString);
-					string DistrictCode = (string)(sResult.Fields.Item("objectcode").ValueAsString);
+					string name = sResult.Fields.Item("name").ValueAsString;
+					string DistrictCode = sResult.Fields.Item("objectcode").ValueAsString;
 
 					OnSelectedDistrict(m_DialectData.GetUsedDialect(DistrictCode),
 						name, 
@@ -276,7 +275,7 @@ namespace MyMoCtrl
 			m_zoomFactor = factor;
 			ChangeMapLayer();
 			axMap.Refresh();
-			return true;;
+			return true;
 		}
 		private void ChangeMapLayer()
 		{
@@ -291,8 +290,7 @@ namespace MyMoCtrl
 		{
 			if( e.shift == 1 )
 				axMap.MousePointer = MousePointerConstants.moZoom;
-			// Key code 17 is Ctrl.
-			if( e.keyCode == 17 )
+			if( e.keyCode == (short)Keys.ControlKey )
 				axMap.MousePointer = MousePointerConstants.moPan;
 		
 		}
@@ -314,23 +312,23 @@ namespace MyMoCtrl
 				return;
 
 			MapLayer mlayer;
-			string objCode="";
+			string districtCode="";
 			MapObjects2.Recordset sResult;
 
 			MapObjects2.Point p;
 			MapObjects2.Polygon pg;
 			string symbol = "";
-			int rgb;
-			Graphics hGraphics;
+			int symbolCode;
+			Graphics graphics;
 
 			Font drawFont;
 			float x=0, y=0;
 			
 			Brush textBrush;
-			int hColor = 0;
+			int symbolColor = 0;
 
 			/* Create graphics object for drawing.*/
-			hGraphics = Graphics.FromHdc( new IntPtr(hDC));
+			graphics = Graphics.FromHdc( new IntPtr(hDC));
 
 			/* Load Spatial Object Layers */
 			/* District Name, Boundary, Dialect Groups */
@@ -339,49 +337,47 @@ namespace MyMoCtrl
 			/* search all shape with the Mapextent */
 			sResult = mlayer.SearchShape(axMap.Extent, SearchMethodConstants.moEdgeTouchOrAreaIntersect,"");   
 
-			/* Create font and brush.*/
+			/* Create font.*/
 			drawFont = new Font("Test", axMap.FromMapDistance(200));
 
 			while( !sResult.EOF )
 			{
-				objCode = (string)(sResult.Fields.Item("objectcode").ValueAsString);
-				string[] s = m_DialectData.GetUsedDialect(objCode);
+				districtCode = sResult.Fields.Item("objectcode").ValueAsString;
+				string[] dialects = m_DialectData.GetUsedDialect(districtCode);
 
 				/* 총개수 계산 */
 				int count=0;
 				// The first pass counts the drawable symbols so CalcSymbolPoint knows the layout.
 				// The second pass increments idx under the same non-zero test, so the indices
 				// match the count.
-				foreach( string DialectCode in s)
+				foreach( string dialectWord in dialects)
 				{
 					/* 해당 방언 부호 얻어오기 */
-					rgb = m_DialectData.GetSymbol(DialectCode, ref hColor);
-					if( rgb != 0 )
+					symbolCode = m_DialectData.GetSymbol(dialectWord, ref symbolColor);
+					if( symbolCode != 0 )
 						count++;					
 				}
 				
 				int idx=0;
 				/* 위치 계산 */
-				foreach( string DialectCode in s)
+				foreach( string dialectWord in dialects)
 				{
-					// hColor is an out value of GetSymbol; resetting it keeps one dialect's colour
-					// from carrying over to the next.
-					hColor = 0;
+					symbolColor = 0;
 					/* 해당 방언 부호 얻어오기 */
-					rgb = m_DialectData.GetSymbol(DialectCode, ref hColor);
-					if( rgb != 0 )
+					symbolCode = m_DialectData.GetSymbol(dialectWord, ref symbolColor);
+					if( symbolCode != 0 )
 					{
-						// The value returned by GetSymbol is drawn as a character code, and hColor
+						// The value returned by GetSymbol is drawn as a character code, and symbolColor
 						// supplies its colour.
-						symbol = String.Format( "{0:c}",  Convert.ToChar(rgb));
+						symbol = String.Format( "{0:c}",  Convert.ToChar(symbolCode));
 						pg = (MapObjects2.Polygon)sResult.Fields.Item("shape").Value;
 						p = pg.Centroid;
 						axMap.FromMapPoint( p, ref x, ref y);
 						CalcSymbolPoint(ref x, ref y, count, idx);
 
-						textBrush = new SolidBrush(System.Drawing.Color.FromArgb(hColor));
+						textBrush = new SolidBrush(System.Drawing.Color.FromArgb(symbolColor));
 
-						hGraphics.DrawString(symbol, drawFont, textBrush, x,y);
+						graphics.DrawString(symbol, drawFont, textBrush, x,y);
 
 						textBrush.Dispose();
 						idx++;
@@ -394,7 +390,7 @@ namespace MyMoCtrl
 			drawFont.Dispose();
 
 			/* Cleanup graphics object.*/
-			hGraphics.Dispose();
+			graphics.Dispose();
 			return;
 		}
 
@@ -416,8 +412,8 @@ namespace MyMoCtrl
 					// left of the centroid and an odd idx sits Distance right, and each pair moves
 					// down by 2*Distance. idx 3 lands at x+Distance, y+2*Distance.
 					x -= Distance;
-					x += Distance * (float)(idx%2)*2;
-					y += Distance *(float)(idx/2)*2;
+					x += Distance * (idx%2)*2;
+					y += Distance *(idx/2)*2;
 					break;
 			}
 			return;
@@ -428,7 +424,7 @@ namespace MyMoCtrl
 			if( !_bViewDistrictName)
 				return;
 			MapLayer mlayer = (MapLayer)axMap.Layers.Item("A_District");	
-			int index;
+			int spaceIndex;
 			MapObjects2.Recordset sResult;
 			MapObjects2.Point p;
 			MapObjects2.Polygon pg;
@@ -445,7 +441,7 @@ namespace MyMoCtrl
 				{
 					/*시또이름 */
 					if(sResult.Fields.Item("Name") != null )
-						name = (string)sResult.Fields.Item("Name").ValueAsString;
+						name = sResult.Fields.Item("Name").ValueAsString;
 					else
 						name = "";
 
@@ -486,24 +482,24 @@ namespace MyMoCtrl
 					if( name.IndexOf("제주") >= 0)				gDistrictSym.Color = (uint)ColorTranslator.ToOle(Color.FromArgb(0xe0, 0xc7, 0x8f));
 
 					/* drawfont size */
-					index = name.IndexOf(" ");
+					spaceIndex = name.IndexOf(" ");
 					{
 						double width, height;
 						width = pg.Extent.Width;
 						height = pg.Extent.Height;
-						/* 면적에 비례해서 출력하기- 작은 지역은 약간 크게 출력한다 */
-						if( pg.Extent.Height *  pg.Extent.Width < 600000)
-							gDistrictSym.Height = 150-(m_zoomFactor<0.2?1:0)*30;
+						/* 면적에 비례해서 출력하기- 작은 지역은 약간 작게 출력한다 */
+						if( height * width < 600000)
+							gDistrictSym.Height = m_zoomFactor < 0.2 ? 120 : 150;
 						else
-							gDistrictSym.Height = 180-(m_zoomFactor<0.2?1:0)*30;
+							gDistrictSym.Height = m_zoomFactor < 0.2 ? 150 : 180;
 						
 					}
 					// When the name has a space, text from the space onward is drawn, including
 					// the space itself.
-					if( index < 0 )
-						axMap.DrawText(name, (object)p,gDistrictSym);
+					if( spaceIndex < 0 )
+						axMap.DrawText(name, p,gDistrictSym);
 					else
-						axMap.DrawText(name.Substring(index),(object)p, gDistrictSym);
+						axMap.DrawText(name.Substring(spaceIndex),p, gDistrictSym);
 					
 					sResult.MoveNext();
 				}
@@ -536,15 +532,15 @@ namespace MyMoCtrl
 			MapObjects2.Recordset sResult = ly.SearchExpression(" objectcode = '"+code+"'");
 			if( !sResult.EOF)
 			{
-				return (string)( sResult.Fields.Item("name").ValueAsString );
+				return sResult.Fields.Item("name").ValueAsString;
 			}
 			return "";
 		}
 
 		private void axMap_MouseMoveEvent(object sender, AxMapObjects2._DMapEvents_MouseMoveEvent e)
 		{
-			if( ((Keys)ModifierKeys & Keys.Shift) != Keys.Shift && 
-				((Keys)ModifierKeys & Keys.Control) != Keys.Control)
+			if( (ModifierKeys & Keys.Shift) != Keys.Shift && 
+				(ModifierKeys & Keys.Control) != Keys.Control)
 			{
 				// Reassigning the tool restores its pointer once Shift and Ctrl are both released,
 				// undoing the pointer that the key-down handler set.

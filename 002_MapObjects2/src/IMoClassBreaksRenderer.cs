@@ -26,7 +26,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(8)]
         [SpecialName]
-        void set_Symbol(short index, [MarshalAs(UnmanagedType.Interface)] Symbol p1);
+        void set_Symbol(short index, [MarshalAs(UnmanagedType.Interface)] Symbol value);
         /// <summary>
         /// Both colors are OLE_COLOR values passed as unsigned 32-bit integers.
         /// </summary>

@@ -25,7 +25,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName]
         [DispId(17)]
-        void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string p1);
+        void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string value);
         /// <summary>
         /// Takes a string key, unlike the short index of Value, and returns a bool.
         /// </summary>

@@ -199,7 +199,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName]
         [DispId(17)]
-        public virtual extern void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string p1);
+        public virtual extern void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string value);
         
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(15)]
@@ -373,8 +373,7 @@ namespace MapObjects2
     {
         
         /// <summary>
-        /// Here MoveTo takes an absolute position and Move takes a relative offset, judging only by
-        /// their separate dispatch numbers and parameter names.
+        /// Here MoveTo takes an absolute position and Move takes a relative offset.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(7)]
@@ -451,7 +450,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName]
         [DispId(26)]
-        public virtual extern void set_MatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string p1);
+        public virtual extern void set_MatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string value);
         
         /// <summary>
         /// The index refers to a candidate from the most recent GenerateCandidates call, so that
@@ -481,7 +480,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName]
         [DispId(28)]
-        public virtual extern void set_MatchVariableIntersectionLink([MarshalAs(UnmanagedType.BStr)] string variable, LinkGroupConstants linkGroup, [MarshalAs(UnmanagedType.BStr)] string p2);
+        public virtual extern void set_MatchVariableIntersectionLink([MarshalAs(UnmanagedType.BStr)] string variable, LinkGroupConstants linkGroup, [MarshalAs(UnmanagedType.BStr)] string value);
         
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName]
@@ -496,7 +495,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName]
         [DispId(29)]
-        public virtual extern void set_BatchMatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string p1);
+        public virtual extern void set_BatchMatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string value);
         
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(17)]

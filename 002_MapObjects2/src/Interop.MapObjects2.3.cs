@@ -502,8 +502,7 @@ namespace MapObjects2 {
         moGeoCS_AlaskanIslands = 37260,
         
         /// <summary>
-        /// Sits alone in the 104xxx band. Its value is unrelated to the NAD1983 code 4269 above and
-        /// must not be derived from it.
+        /// Sits alone in the 104xxx band.
         /// </summary>
         moGeoCS_NAD1983HARN = 104269,
     }
@@ -964,7 +963,7 @@ namespace MapObjects2 {
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.GuidAttribute("83259D41-4A42-11D2-AF7A-006097DA3688")]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     public class GroupRendererClass : IMoGroupRenderer, GroupRenderer {
         
         /// <summary>
@@ -977,8 +976,7 @@ namespace MapObjects2 {
         public virtual extern short Add([global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.IDispatch)] object Renderer) ;
         
         /// <summary>
-        /// Removes a renderer by position. The index is a short, as in Add. With PreserveSig,
-        /// nothing is thrown on the managed side even if the index is not valid.
+        /// Removes a renderer by position. The index is a short, as in Add.
         /// </summary>
         [global::System.Runtime.InteropServices.DispIdAttribute(4)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -992,7 +990,7 @@ namespace MapObjects2 {
     /// every later slot, and calls then land on the wrong native method.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4096)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsDual)]
     [global::System.Runtime.InteropServices.GuidAttribute("83259D42-4A42-11D2-AF7A-006097DA3688")]
     public interface IMoChartRenderer {
@@ -1017,11 +1015,10 @@ namespace MapObjects2 {
         [global::System.Runtime.InteropServices.DispIdAttribute(13)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [global::System.Runtime.CompilerServices.SpecialName]
-        void set_Color(short index, [global::System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_COLOR")] uint p1) ;
+        void set_Color(short index, [global::System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_COLOR")] uint value) ;
         
         /// <summary>
-        /// Takes no arguments and returns nothing. With PreserveSig, nothing is turned into an
-        /// exception on the managed side; whatever the native call does is its only effect.
+        /// Takes no arguments and returns nothing.
         /// </summary>
         [global::System.Runtime.InteropServices.DispIdAttribute(11)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]

@@ -8,8 +8,8 @@ namespace MapObjects2
     
     /// <summary>
     ///An wrapper for the IMoStrings interface</summary>
-    [TypeLibTypeAttribute(4096)]
-    [InterfaceTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     [DefaultMemberAttribute("_Item")]
     [GuidAttribute("9BD6A672-CE75-11D1-AF04-204C4F4F5020")]
     [ComImport()]
@@ -137,8 +137,8 @@ namespace MapObjects2
     
     /// <summary>
     ///An wrapper for the IMoTable interface</summary>
-    [TypeLibTypeAttribute(4096)]
-    [InterfaceTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     [GuidAttribute("9BD6A685-CE75-11D1-AF04-204C4F4F5020")]
     [ComImport()]
     public interface IMoTable
@@ -155,8 +155,8 @@ namespace MapObjects2
     
     /// <summary>
     ///An wrapper for the IMoTableDesc interface</summary>
-    [TypeLibTypeAttribute(4096)]
-    [InterfaceTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     [GuidAttribute("9BD6A68A-CE75-11D1-AF04-204C4F4F5020")]
     [ComImport()]
     public interface IMoTableDesc
@@ -236,8 +236,8 @@ namespace MapObjects2
     
     /// <summary>
     ///An wrapper for the IMoTrackingLayer interface</summary>
-    [TypeLibTypeAttribute(4096)]
-    [InterfaceTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     [GuidAttribute("9BD6A67D-CE75-11D1-AF04-204C4F4F5020")]
     [ComImport()]
     public interface IMoTrackingLayer
@@ -298,8 +298,8 @@ namespace MapObjects2
     
     /// <summary>
     ///An wrapper for the IMoValueMapRenderer interface</summary>
-    [TypeLibTypeAttribute(4096)]
-    [InterfaceTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     [GuidAttribute("9BD6A670-CE75-11D1-AF04-204C4F4F5020")]
     [ComImport()]
     public interface IMoValueMapRenderer
@@ -317,8 +317,8 @@ namespace MapObjects2
     
     /// <summary>
     ///An wrapper for the IMoZRenderer interface</summary>
-    [TypeLibTypeAttribute(4096)]
-    [InterfaceTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     [GuidAttribute("0C8392E4-3CC4-11D2-8AF6-0060082D41FB")]
     [ComImport()]
     public interface IMoZRenderer
@@ -346,7 +346,7 @@ namespace MapObjects2
     ///An wrapper for the LabelPlacer component</summary>
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     [GuidAttribute("83259D45-4A42-11D2-AF7A-006097DA3688")]
-    [TypeLibTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
     public class LabelPlacerClass : IMoLabelPlacer, LabelPlacer
     {
@@ -375,7 +375,7 @@ namespace MapObjects2
     [DefaultMemberAttribute("_Item")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     [GuidAttribute("9BD6A653-CE75-11D1-AF04-204C4F4F5020")]
-    [TypeLibTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
     public class LayersClass : IMoLayers, Layers
     {
@@ -453,7 +453,7 @@ namespace MapObjects2
     [DefaultMemberAttribute("_Parts")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     [GuidAttribute("9BD6A664-CE75-11D1-AF04-204C4F4F5020")]
-    [TypeLibTypeAttribute(2)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
     public class LineClass : IMoLine, Line
     {

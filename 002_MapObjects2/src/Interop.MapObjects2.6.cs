@@ -15,8 +15,7 @@ namespace MapObjects2
 
         /// <summary>
         /// Returns the event at the given index; SpecialName marks this as the getter of an indexed
-        /// property on the COM interface, so it is reached through the Event property as well as
-        /// called directly.
+        /// property on the COM interface.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.CompilerServices.SpecialName()]

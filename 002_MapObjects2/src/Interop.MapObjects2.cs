@@ -318,7 +318,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(6)]
         public virtual extern void SizeSymbols(short startSize, short endSize);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(8), SpecialName]
-        public virtual extern void set_Symbol(short index, [MarshalAs(UnmanagedType.Interface)] Symbol p1);
+        public virtual extern void set_Symbol(short index, [MarshalAs(UnmanagedType.Interface)] Symbol value);
     }
 
     /// <summary>
@@ -346,7 +346,7 @@ namespace MapObjects2
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName, DispId(13)][return: ComAliasName("stdole.OLE_COLOR")]
         public virtual extern uint get_Color(short index);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName, DispId(13)]
-        public virtual extern void set_Color(short index, [ComAliasName("stdole.OLE_COLOR")] uint p1);
+        public virtual extern void set_Color(short index, [ComAliasName("stdole.OLE_COLOR")] uint value);
         /// <summary>
         /// NoNullValue takes no arguments and is called through DispId 11.
         /// </summary>

@@ -156,7 +156,7 @@ namespace MapObjects2
         [DispId(26)]
         [SpecialName]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        void set_MatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string p1);
+        void set_MatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string value);
         [DispId(16)]
         [return: MarshalAs(UnmanagedType.Interface)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -175,14 +175,10 @@ namespace MapObjects2
         [DispId(28)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string get_MatchVariableIntersectionLink([MarshalAs(UnmanagedType.BStr)] string variable, LinkGroupConstants linkGroup);
-        /// <summary>
-        /// The third parameter is named p2 because it carries the assigned value after the two
-        /// index arguments.
-        /// </summary>
         [SpecialName]
         [DispId(28)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        void set_MatchVariableIntersectionLink([MarshalAs(UnmanagedType.BStr)] string variable, LinkGroupConstants linkGroup, [MarshalAs(UnmanagedType.BStr)] string p2);
+        void set_MatchVariableIntersectionLink([MarshalAs(UnmanagedType.BStr)] string variable, LinkGroupConstants linkGroup, [MarshalAs(UnmanagedType.BStr)] string value);
         /// <summary>
         /// Shares DispId 29 with its setter, and is separate from MatchVariableField at DispId 26.
         /// </summary>
@@ -194,7 +190,7 @@ namespace MapObjects2
         [SpecialName]
         [DispId(29)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        void set_BatchMatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string p1);
+        void set_BatchMatchVariableField([MarshalAs(UnmanagedType.BStr)] string variable, [MarshalAs(UnmanagedType.BStr)] string value);
         [DispId(17)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
@@ -266,6 +262,6 @@ namespace MapObjects2
         [DispId(17)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName]
-        void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string p1);
+        void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string value);
     }
 }

@@ -65,9 +65,8 @@ namespace MapObjects2
         [DispId(16)]
         public virtual extern object VisibleRegion { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Struct)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][param: MarshalAs(UnmanagedType.Struct)] set; }
         /// <summary>
-        /// Each member is dispatched by its DispId, not by its name or its place in the class.
-        /// Renaming a method is harmless, but changing a DispId calls a different member of the
-        /// control.
+        /// Each member is dispatched by its DispId, not by its place in the class. Changing a DispId
+        /// calls a different member of the control.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(17)]
@@ -194,7 +193,7 @@ namespace MapObjects2
         public virtual extern void RefreshLayer(short index, [Optional] [MarshalAs(UnmanagedType.Struct)] object rect);
 
         /// <summary>
-        /// Same as ExportMap with the DispId moved to 35. useSourceDepth is an optional VARIANT, so
+        /// ExportMap with an optional useSourceDepth, at DispId 35. useSourceDepth is a VARIANT, so
         /// leaving it out lets the control apply its own default.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -217,9 +216,8 @@ namespace MapObjects2
         public virtual extern void RefreshRect([MarshalAs(UnmanagedType.Interface)] Rectangle rect);
 
         /// <summary>
-        /// TypeLibFunc(TypeLibFuncFlags.FHidden) is FHidden, which hides these WrapperN members from browsers. Each one
-        /// only names a return type, which likely pulls that interface into the wrapper. They are
-        /// numbered 136 to 180 in step with their DispIds, so a new member needs an unused id.
+        /// FHidden hides these WrapperN members from browsers. Each one only names a return type.
+        /// WrapperN has DispId 134 + N (136 to 180), so a new member needs an unused id.
         /// </summary>
         [return: MarshalAs(UnmanagedType.Interface)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

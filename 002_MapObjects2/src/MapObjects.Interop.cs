@@ -4,13 +4,12 @@ namespace MapObjects2 {
 
     /// <summary>
     /// Dispatch-only event sink for the map control; the native side calls members by DispId, so
-    /// each DispId must match the control's event table and renaming or reordering methods changes
-    /// nothing while changing a DispId breaks that event.
+    /// each DispId must match the control's event table, and changing a DispId breaks that event.
     /// </summary>
     [ComImportAttribute()]
     [GuidAttribute("9BD6A64A-CE75-11D1-AF04-204C4F4F5020")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibTypeAttribute(4096)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
     public interface _DMapEvents {
         /// <summary>
         /// Negative DispIds are the standard OLE stock event ids; MouseDown is -605, MouseMove -606

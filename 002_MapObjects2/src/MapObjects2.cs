@@ -272,7 +272,7 @@ namespace MapObjects2
 	}
 
 	/// <summary>
-	/// The DispIds here start at 6, the same as on the line interface. Equal numbers on different
+	/// The methods here start at DispId 6, the same as on the line interface. Equal numbers on different
 	/// interfaces are separate entries and must not be merged.
 	/// </summary>
 	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]

@@ -17,10 +17,6 @@ namespace MapObjects2
         public virtual extern Point Centroid { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
         [DispId(4)]
         public virtual extern Rectangle Extent { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
-        /// <summary>
-        /// PreserveSig keeps the native return value as is, so a failing HRESULT is not turned into
-        /// an exception here.
-        /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(7)]
         public extern virtual bool IsPointIn([MarshalAs(UnmanagedType.Interface)] Point Point);
@@ -47,17 +43,12 @@ namespace MapObjects2
         [return: MarshalAs(UnmanagedType.IDispatch)]
         public extern virtual object Difference([MarshalAs(UnmanagedType.IDispatch)] object anotherShape, [Optional, MarshalAs(UnmanagedType.Struct)] object Extent);
         /// <summary>
-        /// Buffer takes a distance and no second shape; its dispatch id sits between Intersect and
-        /// the other set operations.
+        /// Buffer takes a distance and no second shape.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(15)]
         [return: MarshalAs(UnmanagedType.IDispatch)]
         public extern virtual object Buffer(double distance, [Optional, MarshalAs(UnmanagedType.Struct)] object Extent);
-        /// <summary>
-        /// Intersect uses dispatch id 14, so the ids do not follow declaration order and must stay
-        /// as declared.
-        /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(14)]
         [return: MarshalAs(UnmanagedType.IDispatch)]

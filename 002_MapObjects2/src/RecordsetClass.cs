@@ -7,7 +7,7 @@ namespace MapObjects2
 {
     /// <summary>
     /// Runtime-callable wrapper for the COM recordset class; every member is extern, so calls cross
-    /// into the COM object and HRESULT failures surface as managed exceptions.
+    /// into the COM object.
     /// </summary>
     [ComImport, ClassInterface(ClassInterfaceType.None)]
     [Guid("9BD6A65A-CE75-11D1-AF04-204C4F4F5020")]
@@ -21,10 +21,6 @@ namespace MapObjects2
         public virtual extern int Count { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; }
         [DispId(3)]
         public virtual extern Fields Fields { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
-        /// <summary>
-        /// PreserveSig together with InternalCall leaves marshalling to the runtime, so the method
-        /// signatures here must keep the COM vtable order and types.
-        /// </summary>
         [DispId(9), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void MoveFirst();
         [DispId(10), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

@@ -56,8 +56,7 @@ namespace MapObjects2
         [DispId(15), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void PopulateWithParameters(ProjectionConstants Projection);
         /// <summary>
-        /// TypeLibFunc 64 marks this member hidden; it stays as the DispId 0 default value used for
-        /// indexing.
+        /// Hidden; DispId 0 is the default member used for indexing.
         /// </summary>
         [DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string _Item([MarshalAs(UnmanagedType.Struct)] object Item);

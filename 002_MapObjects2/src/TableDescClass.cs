@@ -17,21 +17,21 @@ namespace MapObjects2
         [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
         public virtual extern FieldTypeConstants get_FieldType(short index);
         [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
-        public virtual extern void set_FieldType(short index, FieldTypeConstants p1);
+        public virtual extern void set_FieldType(short index, FieldTypeConstants value);
         /// <summary>
         /// Precision, length and scale are shorts, so values are limited to the Int16 range.
         /// </summary>
         [DispId(5), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
         public virtual extern short get_FieldPrecision(short index);
         [DispId(5), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
-        public virtual extern void set_FieldPrecision(short index, short p1);
+        public virtual extern void set_FieldPrecision(short index, short value);
         [DispId(6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
         public virtual extern short get_FieldLength(short index);
         [DispId(6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
-        public virtual extern void set_FieldLength(short index, short p1);
+        public virtual extern void set_FieldLength(short index, short value);
         [DispId(7), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
         public virtual extern short get_FieldScale(short index);
         [DispId(7), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), SpecialName]
-        public virtual extern void set_FieldScale(short index, short p1);
+        public virtual extern void set_FieldScale(short index, short value);
     }
 }

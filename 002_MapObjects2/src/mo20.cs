@@ -262,8 +262,7 @@ namespace MapObjects2
         moMethod_HARN = 109613
     }
     /// <summary>
-    /// Only the layer methods starting at DispId 0x16 are declared here; the DispIds must match the
-    /// interface, or the calls bind to the wrong member.
+    /// The DispIds must match the interface, or the calls bind to the wrong member.
     /// </summary>
     [Guid("9BD6A656-CE75-11D1-AF04-204C4F4F5020"), ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class MapLayerClass : IMoMapLayer, MapLayer
